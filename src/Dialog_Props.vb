@@ -26,15 +26,15 @@ Public Class Dialog_Props
 
         If Not appfolderpath.Length = 0 Then
             ' run PoSH
-            Form1.PS.AddScript("Get-XAApplication -FolderPath " & Chr(34) & appfolderpath.ToString & Chr(34))
+            Form1.PowerShellHost.AddScript("Get-XAApplication -FolderPath " & Chr(34) & appfolderpath.ToString & Chr(34))
         Else
-            Form1.PS.AddScript("Get-XAApplication -FolderPath Applications")
+            Form1.PowerShellHost.AddScript("Get-XAApplication -FolderPath Applications")
         End If
 
-        Dim results As Collection(Of PSObject) = Form1.PS.Invoke()
+        Dim results As Collection(Of PSObject) = Form1.PowerShellHost.Invoke()
         ' The shared pipeline keeps its commands after Invoke, so they are cleared here or the
         ' next AddScript would run this query again.
-        Form1.PS.Commands.Clear()
+        Form1.PowerShellHost.Commands.Clear()
 
         Dim member As PSObject
         Dim myapp As String
@@ -115,9 +115,9 @@ Public Class Dialog_Props
         Dim folder As String
 
         ' get all the XA folders and add the Applications root to the Treeview
-        Form1.PS.AddScript("Get-XAFolder")
-        Dim results As Collection(Of PSObject) = Form1.PS.Invoke()
-        Form1.PS.Commands.Clear()
+        Form1.PowerShellHost.AddScript("Get-XAFolder")
+        Dim results As Collection(Of PSObject) = Form1.PowerShellHost.Invoke()
+        Form1.PowerShellHost.Commands.Clear()
 
         ' process it
         Dim member As PSObject
@@ -139,9 +139,9 @@ Public Class Dialog_Props
         Next member
 
         ' Returns a listing of all the XA folders below Applications
-        Form1.PS.AddScript("Get-XAFolder Applications -Recurse")
-        results = Form1.PS.Invoke()
-        Form1.PS.Commands.Clear()
+        Form1.PowerShellHost.AddScript("Get-XAFolder Applications -Recurse")
+        results = Form1.PowerShellHost.Invoke()
+        Form1.PowerShellHost.Commands.Clear()
 
         For Each member In results
 
@@ -172,9 +172,9 @@ Public Class Dialog_Props
     End Function
     Function getworkergroups()
         '' get workergroups and servers
-        Form1.PS.AddScript("Get-XAWorkerGroup")
-        Dim results As Collection(Of PSObject) = Form1.PS.Invoke()
-        Form1.PS.Commands.Clear()
+        Form1.PowerShellHost.AddScript("Get-XAWorkerGroup")
+        Dim results As Collection(Of PSObject) = Form1.PowerShellHost.Invoke()
+        Form1.PowerShellHost.Commands.Clear()
         ListBox_selCTXWGroups.Items.Clear()
 
         Dim member As PSObject
@@ -182,9 +182,9 @@ Public Class Dialog_Props
             ListBox_selCTXWGroups.Items.Add(member.Members("WorkerGroupName").Value.ToString, 1)
         Next member
 
-        Form1.PS.AddScript("Get-XAServer")
-        results = Form1.PS.Invoke()
-        Form1.PS.Commands.Clear()
+        Form1.PowerShellHost.AddScript("Get-XAServer")
+        results = Form1.PowerShellHost.Invoke()
+        Form1.PowerShellHost.Commands.Clear()
         ListBox_selCTXSERVERS.Items.Clear()
 
         For Each member In results

@@ -24,7 +24,7 @@ Public Class Dialog_Report
     Private Sub PrintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripMenuItem.Click
         Dim PrintDialog1 As New PrintDialog()
         If PrintDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            PrintRTB.Print(RichTextBox_Report)
+            PrintRTB.Print(RichTextBox_Report, PrintDialog1.PrinterSettings)
             Me.Close()
         End If
     End Sub

@@ -166,7 +166,7 @@ Partial Public Class Form1
         Dialog_Report.Text = Reporttitle
         ' The logo goes in by way of the system clipboard, which replaces whatever the user had
         ' copied. The same applies to each icon below.
-        System.Windows.Clipboard.SetDataObject(Dialog_About.PictureBox2.Image)
+        Clipboard.SetDataObject(Dialog_About.PictureBox2.Image)
         Dialog_Report.RichTextBox_Report.Paste()
         writeTB("H2", vbNewLine)
         writeTB("H1", Reporttitle & vbNewLine)
@@ -214,7 +214,7 @@ Partial Public Class Form1
                 bmp_img = New Bitmap(bmp_img, 32, 32)
 
                 writeTB("H3", vbTab & vbTab & vbTab)
-                System.Windows.Clipboard.SetDataObject(bmp_img)
+                Clipboard.SetDataObject(bmp_img)
                 Dialog_Report.RichTextBox_Report.Paste()
 
             Catch
@@ -374,7 +374,7 @@ Partial Public Class Form1
         End If
 
         Dialog_Report.Text = Reporttitle
-        System.Windows.Clipboard.SetDataObject(Dialog_About.PictureBox2.Image)
+        Clipboard.SetDataObject(Dialog_About.PictureBox2.Image)
         Dialog_Report.RichTextBox_Report.Paste()
         writeTB("H2", vbNewLine)
         writeTB("H1", Reporttitle & vbNewLine)

@@ -21,7 +21,7 @@ Partial Public Class Form1
 
         End Try
         Try
-            xarunspace.Dispose()
+            avRunspace.Dispose()
         Catch ex As Exception
 
         End Try

@@ -215,4 +215,70 @@ Partial Public Class Form1
     Friend WithEvents Label_AppVTotalPacks As System.Windows.Forms.Label
     Friend WithEvents Label_AppVTotalApps As System.Windows.Forms.Label
 
+    ''' <summary>
+    ''' Sets the working folder, log file and default icon, then checks the licence. The resize
+    ''' handler is attached only once the canvas size it divides by is set.
+    ''' </summary>
+    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        str_Activated = "False"
+        tempfolder = IO.Path.GetTempPath()
+        tempwdir = IO.Path.Combine(tempfolder, "XenAppVSync")
+        str_logfile = tempwdir & "\XenAppVSync.log"
+        LogFile()
+        defaulticon = ConvertToByteArray(Me.Icon)
+        lic_check("")
+        CanvasWidth = Me.Width
+        CanvasHeight = Me.Height
+        AddHandler SizeChanged, AddressOf Form1_SizeChanged
+        AddHandler FormClosing, AddressOf Form1_FormClosing
+    End Sub
+
+    ''' <summary>
+    ''' Opens a runspace on the farm server named in the text box and builds the farm tree. When the
+    ''' server cannot be reached, buildCXtree tells the user and the label stays "Disconnected".
+    ''' </summary>
+    Public Sub MakeXAConn()
+        xabroker = TextBox_XenAppDC.Text
+        Try
+            xarunspace.Dispose()
+        Catch ex As Exception
+        End Try
+        Label_CTXFarm.Text = "Disconnected"
+        xarunspace = RunspaceFactory.CreateRunspace(New WSManConnectionInfo With {.ComputerName = xabroker})
+        Try
+            xarunspace.Open()
+        Catch ex As Exception
+            Logit(ex.Message)
+        End Try
+        PowerShellHost = PowerShell.Create()
+        PowerShellHost.Runspace = xarunspace
+        buildCXtree()
+        If TreeView_XA6Farm.Nodes.Count > 0 Then Label_CTXFarm.Text = TreeView_XA6Farm.Nodes(0).Text
+    End Sub
+
+    ''' <summary>
+    ''' Opens a runspace on the App-V management server named in the text box and builds the package
+    ''' tree. buildappvtree skips a runspace that did not open, so that failure is told here.
+    ''' </summary>
+    Public Sub MakeAppVConn()
+        AppVManagementServer = TextBox_AppVMgmtSvr.Text
+        Try
+            avRunspace.Dispose()
+        Catch ex As Exception
+        End Try
+        Label_appvsrvr.Text = "Disconnected"
+        avRunspace = RunspaceFactory.CreateRunspace(New WSManConnectionInfo With {.ComputerName = AppVManagementServer})
+        Try
+            avRunspace.Open()
+        Catch ex As Exception
+            TreeView_AppV.Nodes.Clear()
+            MsgBox("Unable to access App-V packages. Check if you are connected to the correct server and that you are an App-V Administrator.")
+            Logit("Unable to access App-V packages. " & ex.Message)
+        End Try
+        AppV_ps = PowerShell.Create()
+        AppV_ps.Runspace = avRunspace
+        buildappvtree()
+        If TreeView_AppV.Nodes.Count > 0 Then Label_appvsrvr.Text = AppVManagementServer
+    End Sub
+
 End Class
