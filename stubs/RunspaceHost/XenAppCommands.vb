@@ -218,7 +218,8 @@ Public Class NewXAApplication
         Dim id As Integer = Farm.Root.Elements("Application").Select(Function(a) CInt(a.@ApplicationId)).DefaultIfEmpty(100).Max() + 1
         Dim app As New XElement("Application", New XAttribute("ApplicationId", id))
         For Each p In Me.GetType().GetProperties().Where(Function(x) x.DeclaringType Is Me.GetType())
-            app.SetAttributeValue(p.Name, p.GetValue(Me))
+            Dim value As Object = p.GetValue(Me)
+            app.SetAttributeValue(p.Name, If(value Is Nothing, Nothing, value.ToString()))
         Next
         Farm.Root.Add(app)
         Save()
@@ -235,7 +236,7 @@ Public Class SetXAApplication
 
     Protected Overrides Sub ProcessRecord()
         Dim app = Application(BrowserName)
-        If MyInvocation.BoundParameters.ContainsKey("Enabled") Then app.SetAttributeValue("Enabled", Enabled)
+        If MyInvocation.BoundParameters.ContainsKey("Enabled") Then app.SetAttributeValue("Enabled", Enabled.ToString())
         If Description IsNot Nothing Then app.SetAttributeValue("Description", Description)
         Save()
     End Sub

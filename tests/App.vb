@@ -1,0 +1,144 @@
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' Drives the program as a user does: starts it through its own entry point on a UI thread of its
+''' own, then clicks, selects and answers its dialogs and message boxes from the test's thread.
+''' </summary>
+Public Module App
+    Public Form As Form1
+    Public StartMessage As String
+    Public StartLabels As String
+    Public ReadOnly Data As String = IO.Path.Combine(IO.Path.GetTempPath(), "xenappvsync-tests-" & Process.GetCurrentProcess().Id)
+    Public Const FarmServer As String = "XA65-LON01"
+    Public Const AppVServer As String = "APPV-MGMT01"
+
+    ''' <summary>Starts the program unless it runs, and answers the licence message of its load.</summary>
+    Public Sub Start()
+        If Form IsNot Nothing AndAlso Not Form.IsDisposed Then Return
+        Environment.SetEnvironmentVariable("XENAPPVSYNC_STANDIN_DATA", Data)
+        Dim program As New Thread(Sub() GetType(Form1).Assembly.EntryPoint.Invoke(Nothing, {New String() {}}))
+        program.SetApartmentState(ApartmentState.STA)
+        program.IsBackground = True
+        program.Start()
+        StartMessage = Answer("OK")
+        Form = WaitFor(Of Form1)(Function(f) True)
+        StartLabels = UI(Function() Form.Label_CTXFarm.Text & "|" & Form.Label_appvsrvr.Text)
+    End Sub
+
+    ''' <summary>Starts the program on the shipped farm and connects both panes with their refresh buttons.</summary>
+    Public Sub Connect(Optional shippedFarm As Boolean = True)
+        Start()
+        If shippedFarm Then IO.File.Delete(IO.Path.Combine(Data, "farm.xml"))
+        For Each left As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot Form).ToArray()
+            left.Invoke(Sub() left.Close())
+        Next
+        UI(Sub()
+               Form.TextBox_XenAppDC.Text = FarmServer
+               Form.Button_RefreshXenApp.PerformClick()
+               Form.TextBox_AppVMgmtSvr.Text = AppVServer
+               Form.Button_RefreshAppV.PerformClick()
+           End Sub)
+    End Sub
+
+    Public Function UI(Of T)(work As Func(Of T)) As T
+        Return CType(Form.Invoke(work), T)
+    End Function
+
+    Public Sub UI(work As Action)
+        Form.Invoke(work)
+    End Sub
+
+    ''' <summary>Starts work that opens a modal dialog, without waiting for it.</summary>
+    Public Sub Post(work As Action)
+        Interlocked.Increment(posted)
+        Form.BeginInvoke(Sub()
+                             Try
+                                 work()
+                             Finally
+                                 Interlocked.Decrement(posted)
+                             End Try
+                         End Sub)
+    End Sub
+
+    Private posted As Integer
+
+    ''' <summary>Waits until the posted work has run to its end.</summary>
+    Public Sub Done()
+        Dim deadline As Date = Date.Now.AddMinutes(1)
+        Do While posted > 0 AndAlso Date.Now < deadline
+            Thread.Sleep(50)
+        Loop
+        If posted > 0 Then Throw New TimeoutException("The posted work did not end.")
+    End Sub
+
+    ''' <summary>Selects the farm tree's node with that name (id or folder path).</summary>
+    Public Sub SelectFarm(name As String)
+        UI(Sub() Form.TreeView_XA6Farm.SelectedNode = Form.TreeView_XA6Farm.Nodes.Find(name, True)(0))
+    End Sub
+
+    Public Sub SelectAppV(name As String)
+        UI(Sub() Form.TreeView_AppV.SelectedNode = Form.TreeView_AppV.Nodes.Find(name, True)(0))
+    End Sub
+
+    ''' <summary>Right-clicks a control at a point, as the mouse does.</summary>
+    Public Sub RightClick(target As Control, at As Point)
+        GetType(Control).GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {New MouseEventArgs(MouseButtons.Right, 1, at.X, at.Y, 0)})
+    End Sub
+
+    ''' <summary>Right-clicks a farm tree node and clicks that item of the menu it opens; the item's
+    ''' work runs after this returns, so that its dialogs can be answered.</summary>
+    Public Sub MenuOnNode(name As String, item As Func(Of ToolStripMenuItem))
+        UI(Sub()
+               Dim node As TreeNode = Form.TreeView_XA6Farm.Nodes.Find(name, True)(0)
+               node.EnsureVisible()
+               RightClick(Form.TreeView_XA6Farm, New Point(node.Bounds.X + 2, node.Bounds.Y + 2))
+           End Sub)
+        Post(Sub() item().PerformClick())
+    End Sub
+
+    Public Sub PressEnter(box As TextBox)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyEventArgs(Keys.Enter)})
+    End Sub
+
+    Public Function Logged() As String
+        Return IO.File.ReadAllText(IO.Path.Combine(Form.tempwdir, "XenAppVSync.log"))
+    End Function
+
+    Public Function Texts(list As ListView) As String()
+        Return UI(Function() list.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(t) t).ToArray())
+    End Function
+
+    ''' <summary>Waits for the next modal dialog or message box, types into its first text box when
+    ''' told to, presses the button with that caption and returns the message it showed.</summary>
+    Public Function Answer(button As String, Optional typing As String = Nothing) As String
+        Dim dialog As Form = WaitFor(Of Form)(Function(f) f.Modal AndAlso f.GetType().Assembly IsNot GetType(Form1).Assembly)
+        Return CStr(dialog.Invoke(Function()
+                                      Dim message As String = dialog.Text
+                                      Dim field As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                      If field IsNot Nothing Then message = CStr(field.GetValue(dialog))
+                                      If typing IsNot Nothing Then Controls(dialog).First(Function(c) TypeOf c Is TextBox OrElse TypeOf c Is ComboBox).Text = typing
+                                      CType(Controls(dialog).First(Function(c) TypeOf c Is Button AndAlso c.Text.Replace("&", "") = button), Button).PerformClick()
+                                      Return message
+                                  End Function))
+    End Function
+
+    Public Function Controls(parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(Controls(c)))
+    End Function
+
+    ''' <summary>Waits up to a minute for a shown form of that kind.</summary>
+    Public Function WaitFor(Of T As Form)(match As Func(Of T, Boolean)) As T
+        Dim deadline As Date = Date.Now.AddMinutes(1)
+        Do While Date.Now < deadline
+            Try
+                For Each open As Form In Application.OpenForms.Cast(Of Form).Reverse().ToArray()
+                    If TypeOf open Is T AndAlso open.Visible AndAlso match(open) Then Return open
+                Next
+            Catch ex As InvalidOperationException
+            End Try
+            Thread.Sleep(100)
+        Loop
+        Throw New TimeoutException("No " & GetType(T).Name & " was shown.")
+    End Function
+End Module

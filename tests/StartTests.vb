@@ -1,0 +1,12 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Class StartTests
+    <Fact>
+    Public Sub J1_StartsInEvaluationModeAndDisconnected()
+        App.Start()
+        Assert.Contains("Evaluation Mode", App.StartMessage)
+        Assert.Equal("False", App.Form.str_Activated)
+        Assert.Equal("XenAppVSync", App.UI(Function() App.Form.Text))
+        Assert.Equal("Disconnected|Disconnected", App.StartLabels)
+    End Sub
+End Class
