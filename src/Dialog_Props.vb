@@ -203,6 +203,8 @@ Public Class Dialog_Props
         Next
         ' Change the BackColor for the selected node
         TreeView_XA6Folders.SelectedNode.BackColor = Color.LightBlue
+        ' Kept for the publisher: Mono drops the selection once the closed dialog's handles go.
+        TreeView_XA6Folders.Tag = TreeView_XA6Folders.SelectedNode.Name
     End Sub
     Sub makewhite(ByVal anode As TreeNode)
         For Each tnode As TreeNode In anode.Nodes

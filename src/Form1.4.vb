@@ -135,9 +135,9 @@ Partial Public Class Form1
 
 
         Dim CXappfolder = ""
-        ' Uses the selected folder node's Name. With no selection the exception is swallowed and
-        ' the empty value falls back below.
-        Try : CXappfolder = Dialog_Props.TreeView_XA6Folders.SelectedNode.Name.ToString : Catch ex As Exception : End Try
+        ' Uses the selected folder node's Name, which the folder tree keeps in its Tag. With no
+        ' selection the exception is swallowed and the empty value falls back below.
+        Try : CXappfolder = Dialog_Props.TreeView_XA6Folders.Tag.ToString : Catch ex As Exception : End Try
         If CXappfolder.ToString.Count = 0 Then CXappfolder = "Applications"
 
         ' Arguments are positional. str_args goes into the str_descript slot and vsname goes into

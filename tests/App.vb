@@ -31,7 +31,7 @@ Public Module App
         Start()
         If shippedFarm Then IO.File.Delete(IO.Path.Combine(Data, "farm.xml"))
         For Each left As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot Form).ToArray()
-            left.Invoke(Sub() left.Close())
+            OnUI(left, New Action(Sub() left.Close()))
         Next
         UI(Sub()
                Form.TextBox_XenAppDC.Text = FarmServer
@@ -42,12 +42,18 @@ Public Module App
     End Sub
 
     Public Function UI(Of T)(work As Func(Of T)) As T
-        Return CType(Form.Invoke(work), T)
+        Return CType(OnUI(Form, work), T)
     End Function
 
     Public Sub UI(work As Action)
-        Form.Invoke(work)
+        OnUI(Form, work)
     End Sub
+
+    ''' <summary>Runs work on the program's thread and waits for it. Mono's Invoke runs it on the calling
+    ''' thread when the control's creating thread is unknown, as it is here; BeginInvoke always posts.</summary>
+    Public Function OnUI(target As Control, work As [Delegate]) As Object
+        Return target.EndInvoke(target.BeginInvoke(work))
+    End Function
 
     ''' <summary>Starts work that opens a modal dialog, without waiting for it.</summary>
     Public Sub Post(work As Action)
@@ -101,6 +107,17 @@ Public Module App
         GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyEventArgs(Keys.Enter)})
     End Sub
 
+    ''' <summary>Runs a report and returns the text of the report window it opens, then closes it.</summary>
+    Public Function Report(run As Action) As String
+        UI(run)
+        Dim window As Dialog_Report = WaitFor(Of Dialog_Report)(Function(d) True)
+        Return CStr(OnUI(window, New Func(Of String)(Function()
+                                      Dim text As String = window.RichTextBox_Report.Text
+                                      window.Close()
+                                      Return text
+                                  End Function)))
+    End Function
+
     Public Function Logged() As String
         Return IO.File.ReadAllText(IO.Path.Combine(Form.tempwdir, "XenAppVSync.log"))
     End Function
@@ -113,27 +130,27 @@ Public Module App
     ''' told to, presses the button with that caption and returns the message it showed.</summary>
     Public Function Answer(button As String, Optional typing As String = Nothing) As String
         Dim dialog As Form = WaitFor(Of Form)(Function(f) f.Modal AndAlso f.GetType().Assembly IsNot GetType(Form1).Assembly)
-        Return CStr(dialog.Invoke(Function()
+        Return CStr(OnUI(dialog, New Func(Of String)(Function()
                                       Dim message As String = dialog.Text
                                       Dim field As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                                       If field IsNot Nothing Then message = CStr(field.GetValue(dialog))
                                       If typing IsNot Nothing Then Controls(dialog).First(Function(c) TypeOf c Is TextBox OrElse TypeOf c Is ComboBox).Text = typing
                                       CType(Controls(dialog).First(Function(c) TypeOf c Is Button AndAlso c.Text.Replace("&", "") = button), Button).PerformClick()
                                       Return message
-                                  End Function))
+                                  End Function)))
     End Function
 
     Public Function Controls(parent As Control) As IEnumerable(Of Control)
         Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(Controls(c)))
     End Function
 
-    ''' <summary>Waits up to a minute for a shown form of that kind.</summary>
+    ''' <summary>Waits up to a minute for a shown form of that kind whose handle is set.</summary>
     Public Function WaitFor(Of T As Form)(match As Func(Of T, Boolean)) As T
         Dim deadline As Date = Date.Now.AddMinutes(1)
         Do While Date.Now < deadline
             Try
                 For Each open As Form In Application.OpenForms.Cast(Of Form).Reverse().ToArray()
-                    If TypeOf open Is T AndAlso open.Visible AndAlso match(open) Then Return open
+                    If TypeOf open Is T AndAlso open.IsHandleCreated AndAlso open.Visible AndAlso match(open) Then Return open
                 Next
             Catch ex As InvalidOperationException
             End Try
