@@ -109,13 +109,29 @@ Public Module App
 
     ''' <summary>Runs a report and returns the text of the report window it opens, then closes it.</summary>
     Public Function Report(run As Action) As String
-        UI(run)
-        Dim window As Dialog_Report = WaitFor(Of Dialog_Report)(Function(d) True)
+        Dim window As Dialog_Report = OpenReport(run)
         Return CStr(OnUI(window, New Func(Of String)(Function()
                                       Dim text As String = window.RichTextBox_Report.Text
                                       window.Close()
                                       Return text
                                   End Function)))
+    End Function
+
+    Public Function OpenReport(run As Action) As Dialog_Report
+        UI(run)
+        Return WaitFor(Of Dialog_Report)(Function(d) True)
+    End Function
+
+    ''' <summary>The PowerShell host processes that this test run's program has started.</summary>
+    Public Function HostProcesses() As Integer
+        Return IO.Directory.GetDirectories("/proc").Count(Function(d)
+                                                                Try
+                                                                    Return IO.File.ReadAllText(d & "/cmdline").Contains("RunspaceHost.dll") AndAlso
+                                                                        IO.File.ReadAllText(d & "/environ").Contains(Data)
+                                                                Catch ex As Exception
+                                                                    Return False
+                                                                End Try
+                                                            End Function)
     End Function
 
     Public Function Logged() As String
@@ -126,15 +142,15 @@ Public Module App
         Return UI(Function() list.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(t) t).ToArray())
     End Function
 
-    ''' <summary>Waits for the next modal dialog or message box, types into its first text box when
-    ''' told to, presses the button with that caption and returns the message it showed.</summary>
+    ''' <summary>Waits for the next modal dialog or message box, types into its first text or file name
+    ''' box when told to, presses the button with that caption and returns the message it showed.</summary>
     Public Function Answer(button As String, Optional typing As String = Nothing) As String
         Dim dialog As Form = WaitFor(Of Form)(Function(f) f.Modal AndAlso f.GetType().Assembly IsNot GetType(Form1).Assembly)
         Return CStr(OnUI(dialog, New Func(Of String)(Function()
                                       Dim message As String = dialog.Text
                                       Dim field As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                                       If field IsNot Nothing Then message = CStr(field.GetValue(dialog))
-                                      If typing IsNot Nothing Then Controls(dialog).First(Function(c) TypeOf c Is TextBox OrElse TypeOf c Is ComboBox).Text = typing
+                                      If typing IsNot Nothing Then Controls(dialog).First(Function(c) TypeOf c Is TextBox OrElse (TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown)).Text = typing
                                       CType(Controls(dialog).First(Function(c) TypeOf c Is Button AndAlso c.Text.Replace("&", "") = button), Button).PerformClick()
                                       Return message
                                   End Function)))
