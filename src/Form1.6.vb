@@ -557,6 +557,7 @@ Partial Public Class Form1
         Try
             PowerShellHost.Invoke()
             Label_CTXENABLED.Text = str_CTX_title
+            Logit("Application ID: " & str_CTXAPPID & " Enabled: " & str_CTX_title)
         Catch ex As Exception
 
         End Try

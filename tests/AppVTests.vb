@@ -66,11 +66,23 @@ Public Class AppVTests
         Assert.Contains("Citrix Application:" & vbTab & "Paint.NET", report)
     End Sub
 
+    ''' <summary>The browser found first on the PATH here records how it was started.</summary>
     <Fact>
     Public Sub J23_ViewStartsThePackageBrowserAndEnablesTheButtonAgain()
         App.Connect()
         App.SelectAppV(SevenZip)
-        App.UI(Sub() App.Form.Button_AppVPackView.PerformClick())
+        Dim browser As String = IO.Path.Combine(App.Data, "browser")
+        IO.Directory.CreateDirectory(browser)
+        IO.File.WriteAllText(IO.Path.Combine(browser, "AppV5Browser.exe"), "#!/bin/sh" & vbLf & "echo ""$@"" > """ & browser & "/started""" & vbLf)
+        Process.Start("chmod", "+x " & IO.Path.Combine(browser, "AppV5Browser.exe")).WaitForExit()
+        Dim path As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", browser & ":" & path)
+        Try
+            App.UI(Sub() App.Form.Button_AppVPackView.PerformClick())
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+        End Try
+        Assert.Equal(App.UI(Function() App.Form.Label_APPVPackageURL.Text), IO.File.ReadAllText(IO.Path.Combine(browser, "started")).Trim())
         Assert.True(App.UI(Function() App.Form.Button_AppVPackView.Enabled))
     End Sub
 End Class

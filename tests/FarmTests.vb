@@ -93,6 +93,7 @@ Public Class FarmTests
         App.SelectFarm("102")
         App.UI(Sub() App.Form.Button_CTXENDIS.PerformClick())
         Assert.Equal("False|Enable", App.UI(Function() App.Form.Label_CTXENABLED.Text & "|" & App.Form.Button_CTXENDIS.Text))
+        Assert.EndsWith("Application ID: 102 Enabled: False" & vbNewLine, App.Logged())
         App.Connect(shippedFarm:=False)
         App.SelectFarm("102")
         Assert.Equal("False|Enable", App.UI(Function() App.Form.Label_CTXENABLED.Text & "|" & App.Form.Button_CTXENDIS.Text))
