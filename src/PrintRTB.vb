@@ -7,9 +7,10 @@ Partial Class Dialog_Report
     ''' (the twips constants above, in hundredths of an inch).
     ''' </summary>
     Private Class PrintRTB
-        Public Shared Sub Print(rtb As RichTextBox, Optional settings As PrinterSettings = Nothing)
+        ''' <summary>Prints to the printer that the print dialog's settings name.</summary>
+        Public Shared Sub Print(rtb As RichTextBox, settings As PrinterSettings)
             Dim doc As PrintDocument = Document(rtb)
-            If settings IsNot Nothing Then doc.PrinterSettings = settings
+            doc.PrinterSettings = settings
             doc.Print()
         End Sub
 

@@ -5,8 +5,6 @@
 Namespace System.Management.Automation
 
     Public Class PowerShell
-        Implements IDisposable
-
         Public ReadOnly Property Commands As New PSCommand
         Public Property Runspace As Runspaces.Runspace
 
@@ -37,9 +35,6 @@ Namespace System.Management.Automation
         Public Function Invoke() As Collection(Of PSObject)
             Return Runspace.Run(Commands.List)
         End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-        End Sub
     End Class
 
     Public Class PSCommand
