@@ -13,11 +13,13 @@ Public Class FarmTests
         Assert.Equal("Office Servers", App.UI(Function() App.Form.TreeView_XA6Farm.Nodes.Find("XA-W01", True)(0).Text))
     End Sub
 
-    <Fact>
-    Public Sub J2_AnUnknownFarmServerIsToldAndLeavesTheFarmDisconnected()
+    <Theory>
+    <InlineData("NOSUCHSERVER")>
+    <InlineData("")>
+    Public Sub J2_AnUnknownFarmServerIsToldAndLeavesTheFarmDisconnected(server As String)
         App.Connect()
         App.Post(Sub()
-                     App.Form.TextBox_XenAppDC.Text = "NOSUCHSERVER"
+                     App.Form.TextBox_XenAppDC.Text = server
                      App.Form.Button_RefreshXenApp.PerformClick()
                  End Sub)
         Assert.Contains("Unable to access XenApp Farm", App.Answer("OK"))

@@ -32,7 +32,7 @@ Namespace System.Management.Automation.Runspaces
 
         ''' <summary>Fails, as an unreachable server does, when no stand-in serves the computer name.</summary>
         Public Sub Open()
-            Dim start As New ProcessStartInfo("dotnet", """" & HostPath() & """ " & Encode(computerName)) With {
+            Dim start As New ProcessStartInfo("dotnet", """" & HostPath() & """ """ & Encode(computerName) & """") With {
                 .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True}
             start.EnvironmentVariables("XENAPPVSYNC_STANDIN_DATA") = If(Environment.GetEnvironmentVariable("XENAPPVSYNC_STANDIN_DATA"),
                 Path.Combine(Path.GetTempPath(), "xenappvsync-standin-" & Process.GetCurrentProcess().Id))
