@@ -12,16 +12,12 @@ Module Program
     Function Main(args As String()) As Integer
         Dim computer As String = Decode(args(0))
         Dim state As InitialSessionState = InitialSessionState.CreateDefault2()
-        Dim commands As Type()
-        If FarmCommand.Serves(computer) Then
-            commands = GetType(FarmCommand).Assembly.GetTypes().Where(Function(t) t.IsSubclassOf(GetType(FarmCommand)) AndAlso Not t.IsAbstract).ToArray()
-        ElseIf AppVCommand.Serves(computer) Then
-            commands = GetType(AppVCommand).Assembly.GetTypes().Where(Function(t) t.IsSubclassOf(GetType(AppVCommand))).ToArray()
-        Else
+        Dim served As Type = If(FarmCommand.Serves(computer), GetType(FarmCommand), If(AppVCommand.Serves(computer), GetType(AppVCommand), Nothing))
+        If served Is Nothing Then
             Console.WriteLine("REFUSED")
             Return 1
         End If
-        For Each command In commands
+        For Each command In served.Assembly.GetTypes().Where(Function(t) t.IsSubclassOf(served) AndAlso Not t.IsAbstract)
             Dim name As CmdletAttribute = command.GetCustomAttributes(GetType(CmdletAttribute), False)(0)
             state.Commands.Add(New SessionStateCmdletEntry(name.VerbName & "-" & name.NounName, command, Nothing))
         Next
