@@ -73,7 +73,7 @@ Public Class AppVTests
         App.SelectAppV(SevenZip)
         Dim browser As String = IO.Path.Combine(App.Data, "browser")
         IO.Directory.CreateDirectory(browser)
-        IO.File.WriteAllText(IO.Path.Combine(browser, "AppV5Browser.exe"), "#!/bin/sh" & vbLf & "echo ""$@"" > """ & browser & "/started""" & vbLf)
+        IO.File.WriteAllText(IO.Path.Combine(browser, "AppV5Browser.exe"), "#!/bin/sh" & vbLf & "echo ""$@"" > """ & browser & "/record"" && mv """ & browser & "/record"" """ & browser & "/started""" & vbLf)
         Process.Start("chmod", "+x " & IO.Path.Combine(browser, "AppV5Browser.exe")).WaitForExit()
         Dim path As String = Environment.GetEnvironmentVariable("PATH")
         Environment.SetEnvironmentVariable("PATH", browser & ":" & path)
@@ -82,6 +82,11 @@ Public Class AppVTests
         Finally
             Environment.SetEnvironmentVariable("PATH", path)
         End Try
+        ' Under Mono the program's wait can end before the browser has written its record.
+        Dim deadline As Date = Date.Now.AddSeconds(10)
+        Do Until IO.File.Exists(IO.Path.Combine(browser, "started")) OrElse Date.Now > deadline
+            Threading.Thread.Sleep(50)
+        Loop
         Assert.Equal(App.UI(Function() App.Form.Label_APPVPackageURL.Text), IO.File.ReadAllText(IO.Path.Combine(browser, "started")).Trim())
         Assert.True(App.UI(Function() App.Form.Button_AppVPackView.Enabled))
     End Sub
