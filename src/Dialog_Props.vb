@@ -79,8 +79,8 @@ Public Class Dialog_Props
             MsgBox("You must select at least one XenApp Server or Worker Group.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        stripchars(TextBox_ClientFolder.Text)
-        stripchars(TextBox_StartMenuFolder.Text)
+        TextBox_ClientFolder.Text = stripchars(TextBox_ClientFolder.Text)
+        TextBox_StartMenuFolder.Text = stripchars(TextBox_StartMenuFolder.Text)
 
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()

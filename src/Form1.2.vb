@@ -198,13 +198,13 @@ Partial Public Class Form1
         PowerShellHost.AddScript("Get-XAServer")
         Try
             c_reccol = PowerShellHost.Invoke
-            CTXTotalApps = c_reccol.Count
+            CTXTotalServers = c_reccol.Count
         Catch ex As Exception
 
         End Try
 
         PowerShellHost.Commands.Clear()
-        Label_CTXTotalServers.Text = CTXTotalApps
+        Label_CTXTotalServers.Text = CTXTotalServers
         str_ServerID = ""
         ' Servers are placed under the folder nodes built above, found by FolderPath.
         For Each c_recrow In c_reccol
@@ -308,13 +308,13 @@ Partial Public Class Form1
                 AppVTotalApps = c_reccol.Count.ToString
                 Label_AppVTotalApps.Text = AppVTotalApps
             Catch ex As Exception
-
+                AppVTotalApps = 0
             End Try
 
             AppV_ps.Commands.Clear()
 
-            ' Zero applications is taken to mean the App-V server could not be queried, and no
-            ' tree is built.
+            ' Zero applications, also when the query fails after an earlier build, is taken to mean
+            ' the App-V server could not be queried, and no tree is built.
             If AppVTotalApps = 0 Then
                 MsgBox("Unable to access App-V packages. Check if you are connected to the correct server and that you are an App-V Administrator.")
                 logit("Unable to access App-V packages. Check if you are connected to the correct server and that you are an App-V Administrator.")
@@ -610,7 +610,9 @@ Partial Public Class Form1
             Try
                 c_reccol = PowerShellHost.Invoke
             Catch ex As Exception
-
+                ' A failed query lists nothing, and its command is not left for the next Invoke.
+                PowerShellHost.Commands.Clear()
+                Exit Function
             End Try
 
             For Each c_recrow In c_reccol

@@ -38,9 +38,10 @@ Partial Public Class Form1
         Dim nodes As XmlNodeList
         nodes = XMLDoc.GetElementsByTagName("Shortcut")
 
-        ' The seven values are not reset per Shortcut, so an element missing from one Shortcut
-        ' keeps the value read from an earlier one.
+        ' The values are reset for each Shortcut, so an element missing from one Shortcut leaves
+        ' its label empty instead of showing an earlier Shortcut's value.
         For Each node As XmlNode In nodes
+            appv_link = "" : targetpath = "" : args = "" : description = "" : showcmd = "" : icon = "" : workdir = ""
             For Each data As XmlNode In node
                 Select Case data.Name
                     Case "File"
@@ -223,10 +224,12 @@ Partial Public Class Form1
                     Label_CTXSRVInstDate.Text = P.Members("CitrixInstallDate").Value.ToString
                     Label_CTXSRVLogons.Text = P.Members("LogonMode").Value.ToString
                     ' If the license server members or SessionCount cannot be read, the error is
-                    ' ignored and the reset values remain; a failure on the license line also
-                    ' skips the session count.
+                    ' ignored and the reset value remains; each is read on its own.
                     Try
                         Label_CTXSRVLicSrv.Text = P.Members("LicenseServerName").Value.ToString + ":" + P.Members("LicenseServerPortNumber").Value.ToString()
+                    Catch ex As Exception
+                    End Try
+                    Try
                         Label_CTXSRVSessCount.Text = P.Members("SessionCount").Value.ToString
                     Catch ex As Exception
 

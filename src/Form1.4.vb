@@ -306,11 +306,12 @@ Partial Public Class Form1
 
         Dim output As Collections.ObjectModel.Collection(Of PSObject)
 
-        ' Any exception from Invoke leaves "False". Success is replaced by the ApplicationId taken
-        ' from the first returned object.
+        ' An exception from Invoke, or no object back from it (New-XAApplication wrote only an
+        ' error), leaves "False". Success is replaced by the ApplicationId taken from the first
+        ' returned object.
         success = "False"
         Try
-            output = PowerShellHost.Invoke() : success = "True"
+            output = PowerShellHost.Invoke() : If output.Count > 0 Then success = "True"
         Catch ex As Exception
         End Try
         PowerShellHost.Commands.Clear()
@@ -429,20 +430,22 @@ Partial Public Class Form1
         Dim appv_dest As String = tempwdir
         If File.Exists(AppVDownloadPath) Then
             Dim archive As ZipArchive = System.IO.Compression.ZipFile.OpenRead(AppVDownloadPath)
+            ' Closed even when the extraction throws, so the package file is not left locked.
+            Try
+                For Each entry As ZipArchiveEntry In archive.Entries
 
-            For Each entry As ZipArchiveEntry In archive.Entries
 
+                    If entry.Name = extrfile Then
+                        ZipFileExtensions.ExtractToFile(entry, Path.Combine(appv_dest, entry.Name), True)
 
-                If entry.Name = extrfile Then
-                    ZipFileExtensions.ExtractToFile(entry, Path.Combine(appv_dest, entry.Name), True)
-
-                    Exit For
-                End If
-            Next
-
-            archive.Dispose()
-            archive = Nothing
-            appv_dest = Nothing
+                        Exit For
+                    End If
+                Next
+            Finally
+                archive.Dispose()
+                archive = Nothing
+                appv_dest = Nothing
+            End Try
 
         End If
 
@@ -455,9 +458,10 @@ Partial Public Class Form1
         If Label_appvsrvr.Text <> "Disconnected" Then
             Dim AppVPackageVersionID As String = ""
             ' The Description must hold "name:PackageGuid_Id". For example "Pkg:abc_7" gives
-            ' AppVPackageID "abc" and PackageVersionid "7".
+            ' AppVPackageID "abc" and PackageVersionid "7". With no "_" after the last ":" the
+            ' AppVPackageID is empty, and no package is found.
             Dim AppVPackageID As String = Mid(Label_CTXDESC.Text, InStrRev(Label_CTXDESC.Text, ":") + 1)
-            AppVPackageID = Mid(AppVPackageID, 1, InStrRev(AppVPackageID, "_") - 1)
+            AppVPackageID = Mid(AppVPackageID, 1, Math.Max(InStrRev(AppVPackageID, "_") - 1, 0))
             Dim PackageVersionid As String = Mid(Label_CTXDESC.Text, InStrRev(Label_CTXDESC.Text, "_") + 1)
             Dim UpDateAvail As String = "False"
             Dim NewID As String = ""
@@ -466,7 +470,7 @@ Partial Public Class Form1
             Dim output As Collections.ObjectModel.Collection(Of PSObject)
             output = AppV_ps.Invoke() : AppV_ps.Commands.Clear()
             For Each item In output
-                ' Ids are compared as text here and below, not as numbers.
+                ' Ids are matched as text here, and ordered as numbers below, so 10 comes after 9.
                 If item.Members.Item("Id").Value.ToString = PackageVersionid Then
                     AppVPackageID = item.Members.Item("PackageGuid").Value.ToString
                     AppVPackageVersionID = item.Members.Item("VersionGuid").Value.ToString
@@ -480,7 +484,7 @@ Partial Public Class Form1
                     For Each item_cp In pck_output
                         ' Only the first version returned for the package is checked. An update is
                         ' reported only when its Id is greater than the current one.
-                        If item_cp.Members.Item("Id").Value.ToString <= PackageVersionid Then : Exit For : End If
+                        If Val(item_cp.Members.Item("Id").Value) <= Val(PackageVersionid) Then : Exit For : End If
                         UpDateAvail = "True"
                         NewID = item_cp.Members.Item("PackageGuid").Value.ToString
                         NewVersionID = item_cp.Members.Item("VersionGuid").Value.ToString
@@ -502,7 +506,7 @@ Partial Public Class Form1
                         Exit Sub
                     End If
                     For Each item_cp In pck_output
-                        If item_cp.Members.Item("Id").Value.ToString > PackageVersionid Then
+                        If Val(item_cp.Members.Item("Id").Value) > Val(PackageVersionid) Then
                             UpDateAvail = "True"
                             NewID = item_cp.Members.Item("PackageGuid").Value.ToString
                             NewVersionID = item_cp.Members.Item("VersionGuid").Value.ToString
@@ -532,7 +536,8 @@ Partial Public Class Form1
                     Button_SyncPack.ForeColor = Color.Red
                     Button_SyncPack.Visible = True
                 End If
-                treeNode.Expand()
+                ' Nothing when the current package was not found and the update is cancelled.
+                If treeNode IsNot Nothing Then treeNode.Expand()
             End If
         End If
     End Sub

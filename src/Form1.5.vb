@@ -37,9 +37,10 @@ Partial Public Class Form1
             AppName = app_ps_Members("Description").Value.ToString
             ' The package name is the text after the last ":" and before the last "_". For
             ' example, a description "App:Office_2" gives AppPkgID "Office" and AppPkgVerID "2".
-            ' With no ":", the whole description is used. The description must contain "_" after
-            ' its last ":", otherwise Mid gets a length of -1 and throws.
+            ' With no ":", the whole description is used. A description with no "_" after its
+            ' last ":" names no package, so that application and its accounts are left as they are.
             Dim AppPkgID As String = Mid(AppName, InStrRev(AppName, ":") + 1)
+            If InStr(AppPkgID, "_") = 0 Then Continue For
             AppPkgID = Mid(AppPkgID, 1, InStrRev(AppPkgID, "_") - 1)
             Dim AppPkgVerID As String = Mid(AppName, InStrRev(AppName, "_") + 1)
             Browsername = app_ps_Members("Browsername").Value.ToString
@@ -196,8 +197,9 @@ Partial Public Class Form1
             For Each item As PSObject In coll
 
                 ' Only servers not already listed for the application are offered.
-                ' FindItemWithText matches on the start of an item's text, ignoring case.
-                If IsNothing(ListBox_CTXSERVERS.FindItemWithText(item.ToString)) Then
+                ' FindItemWithText matches the whole text of an item here, ignoring case; given a
+                ' start index it throws on an empty list, so that is tested first.
+                If ListBox_CTXSERVERS.Items.Count = 0 OrElse IsNothing(ListBox_CTXSERVERS.FindItemWithText(item.ToString, False, 0, False)) Then
                     ' Image index 0 marks servers and 1 marks worker groups in the dialog lists.
                     Dialog_AddRem.ListBox_DselCTXSERVERS.Items.Add(item.ToString, 0)
                 End If
@@ -208,7 +210,7 @@ Partial Public Class Form1
             coll = PowerShellHost.Invoke()
             PowerShellHost.Commands.Clear()
             For Each item As PSObject In coll
-                If IsNothing(ListBox_CTXWGroups.FindItemWithText(item.ToString)) Then
+                If ListBox_CTXWGroups.Items.Count = 0 OrElse IsNothing(ListBox_CTXWGroups.FindItemWithText(item.ToString, False, 0, False)) Then
                     Dialog_AddRem.ListBox_DselCTXWGroups.Items.Add(item.ToString, 1)
                 End If
             Next
@@ -242,15 +244,18 @@ Partial Public Class Form1
             Next
 
             'To work around an issue with Powershell, a warning message will cause the script to fail (see article CTX135668).
-            success = "False"
-            Try
-                coll = PowerShellHost.Invoke()
-                success = "True"
-            Catch ex As Exception
-            End Try
+            ' Runs only when an item was ticked, so an empty pipeline is not logged as a failure.
+            If Dialog_AddRem.ListBox_DselCTXSERVERS.CheckedItems.Count > 0 Then
+                success = "False"
+                Try
+                    coll = PowerShellHost.Invoke()
+                    success = "True"
+                Catch ex As Exception
+                End Try
 
-            PowerShellHost.Commands.Clear()
-            Logit("Operation completed: " & success)
+                PowerShellHost.Commands.Clear()
+                Logit("Operation completed: " & success)
+            End If
 
             'Followed by the Worker Groups.....
             For Each item As ListViewItem In Dialog_AddRem.ListBox_DselCTXWGroups.Items
@@ -261,15 +266,18 @@ Partial Public Class Form1
             Next
 
             'To work around an issue with Powershell, a warning message will cause the script to fail (see article CTX135668).
-            success = "False"
-            Try
-                coll = PowerShellHost.Invoke()
-                success = "True"
-            Catch ex As Exception
-            End Try
+            ' Runs only when an item was ticked, so an empty pipeline is not logged as a failure.
+            If Dialog_AddRem.ListBox_DselCTXWGroups.CheckedItems.Count > 0 Then
+                success = "False"
+                Try
+                    coll = PowerShellHost.Invoke()
+                    success = "True"
+                Catch ex As Exception
+                End Try
 
-            PowerShellHost.Commands.Clear()
-            Logit("Operation completed: " & success)
+                PowerShellHost.Commands.Clear()
+                Logit("Operation completed: " & success)
+            End If
 
             buildCXtree()
             ' The tree is rebuilt, so the application is reselected by its node Name, which is the
@@ -353,15 +361,18 @@ Partial Public Class Form1
             Next
 
             'To work around an issue with Powershell, a warning message will cause the script to fail (see article CTX135668).
-            success = "False"
-            Try
-                PowerShellHost.Invoke()
-                success = "True"
-            Catch ex As Exception
-            End Try
+            ' Runs only when an item was ticked, so an empty pipeline is not logged as a failure.
+            If Dialog_AddRem.ListBox_DselCTXSERVERS.CheckedItems.Count > 0 Then
+                success = "False"
+                Try
+                    PowerShellHost.Invoke()
+                    success = "True"
+                Catch ex As Exception
+                End Try
 
-            PowerShellHost.Commands.Clear()
-            Logit("Operation completed: " & success)
+                PowerShellHost.Commands.Clear()
+                Logit("Operation completed: " & success)
+            End If
 
 
             'Now the Worker Groups.....
@@ -373,15 +384,18 @@ Partial Public Class Form1
             Next
 
             'To work around an issue with Powershell, a warning message will cause the script to fail (see article CTX135668).
-            success = "False"
-            Try
-                PowerShellHost.Invoke()
-                success = "True"
-            Catch ex As Exception
-            End Try
+            ' Runs only when an item was ticked, so an empty pipeline is not logged as a failure.
+            If Dialog_AddRem.ListBox_DselCTXWGroups.CheckedItems.Count > 0 Then
+                success = "False"
+                Try
+                    PowerShellHost.Invoke()
+                    success = "True"
+                Catch ex As Exception
+                End Try
 
-            PowerShellHost.Commands.Clear()
-            Logit("Operation completed: " & success)
+                PowerShellHost.Commands.Clear()
+                Logit("Operation completed: " & success)
+            End If
 
             buildCXtree()
             Dim node As TreeNode() = TreeView_XA6Farm.Nodes.Find(Browsername, True)
@@ -519,15 +533,20 @@ Partial Public Class Form1
                 Try
                     ' ExtractAssociatedIcon returns the shell icon for the file, which is then
                     ' resized to 32x32.
-                    Dim myIcon As Icon = New Icon(Icon.ExtractAssociatedIcon(f.FullName), 32, 32)
+                    Dim shellIcon As Icon = Icon.ExtractAssociatedIcon(f.FullName)
+                    Dim myIcon As Icon = New Icon(shellIcon, 32, 32)
                     Dim icoBmp As New Bitmap(32, 32)
                     icoBmp = myIcon.ToBitmap
                     PictureBox_appicon.Image = icoBmp
-                    Dim ConvIcon As Icon = Drawing.Icon.FromHandle(icoBmp.GetHicon)
+                    ' FromHandle does not own GetHicon's handle, so it is destroyed below.
+                    Dim hIcon As IntPtr = icoBmp.GetHicon
+                    Dim ConvIcon As Icon = Drawing.Icon.FromHandle(hIcon)
                     currenticon = ConvertToByteArray(ConvIcon)
 
+                    shellIcon.Dispose()
                     myIcon.Dispose()
                     ConvIcon.Dispose()
+                    DestroyIcon(hIcon.ToInt32)
 
                 Catch ex As Exception
 
@@ -550,7 +569,7 @@ Partial Public Class Form1
     Function imagetobase64string(ByVal img As Image, ByVal format As ImageFormat) As String
         Dim imgstring As String
         Using m As New MemoryStream
-            img.Save(m, Imaging.ImageFormat.Icon)
+            img.Save(m, format)
             imgstring = Convert.ToBase64String(m.ToArray())
             Return String.Concat(imgstring)
         End Using
@@ -605,9 +624,10 @@ Partial Public Class Form1
 
 
     ''' <summary>
-    ''' Returns the first space-separated token of the ProgID's shell\runas\command value. For
-    ''' example, C:\x\app.exe "%1" gives C:\x\app.exe. An empty extension or a missing key returns
-    ''' "".
+    ''' Returns the program of the ProgID's shell\runas\command value: the text inside its first
+    ''' pair of quotes, or else its first space-separated token. For example, C:\x\app.exe "%1"
+    ''' gives C:\x\app.exe, and "C:\Program Files\app.exe" "%1" gives C:\Program Files\app.exe.
+    ''' An empty extension or a missing key returns "".
     ''' </summary>
     Function GetAssociatedProgram(ByVal FileExtension As String) As String
         Dim programName As String
@@ -622,7 +642,8 @@ Partial Public Class Form1
             regKeyApp = regKeyApp.OpenSubKey(programName & "\shell\runas\command")
             Dim vals() As String = Split(regKeyApp.GetValue(Nothing), """")
 
-            vals = Split(regKeyApp.GetValue(Nothing), " ")
+            If vals.Length > 1 AndAlso vals(0).Trim().Length = 0 Then vals = {vals(1)} Else vals = Split(regKeyApp.GetValue(Nothing), " ")
+            regKeyApp.Close() : reg.Close()
             ' If the first token is blank, the function falls through and returns Nothing.
             If vals(0).Trim().Length > 0 Then
                 Return vals(0).ToString
@@ -641,6 +662,8 @@ Partial Public Class Form1
             Dim ptrIcon As IntPtr = New IntPtr(retVal)
             ' The extracted icon is resized to 16x16.
             Dim retIcon As New Icon(Drawing.Icon.FromHandle(ptrIcon), 16, 16)
+            ' The resized icon has a handle of its own, so the extracted one is released.
+            DestroyIcon(retVal)
             Return retIcon
         End If
     End Function

@@ -207,11 +207,14 @@ Partial Public Class Form1
                 Next
                 Dim str_memstream As New MemoryStream(rawData, 0, rawData.Length)
                 str_memstream.Write(rawData, 0, rawData.Length)
-                bmp_img = Image.FromStream(str_memstream)
+                ' The Write leaves the stream at its end, so it is rewound before the image is read.
+                str_memstream.Position = 0
+                Dim decoded As Image = Image.FromStream(str_memstream)
 
                 ' Scaled to 32x32 so the icons line up in the report whatever size the server
-                ' returns.
-                bmp_img = New Bitmap(bmp_img, 32, 32)
+                ' returns. The scaled copy stays, because the clipboard holds it for the paste.
+                bmp_img = New Bitmap(decoded, 32, 32)
+                decoded.Dispose() : str_memstream.Dispose()
 
                 writeTB("H3", vbTab & vbTab & vbTab)
                 Clipboard.SetDataObject(bmp_img)
@@ -479,31 +482,33 @@ Partial Public Class Form1
                 Dim AppV_GUID As String = ""
                 Dim AppV_AppID As String = ""
 
-                ' Uses the same "<anything>:<package id>_<app id>" split as writeCTXreport, but
-                ' here the description is not first checked for a ":".
-                AppV_GUID = Split(reportstr_description, ":")(1).ToString
-                AppV_GUID = Split(AppV_GUID, "_")(0).ToString
-                AppV_AppID = Split(reportstr_description, ":")(1).ToString
-                AppV_AppID = Mid(AppV_AppID, InStr(AppV_AppID, "_") + 1)
+                ' Uses the same "<anything>:<package id>_<app id>" split as writeCTXreport, and
+                ' like it skips a description with no ":", which names no package.
+                If InStr(reportstr_description, ":") > 0 Then
+                    AppV_GUID = Split(reportstr_description, ":")(1).ToString
+                    AppV_GUID = Split(AppV_GUID, "_")(0).ToString
+                    AppV_AppID = Split(reportstr_description, ":")(1).ToString
+                    AppV_AppID = Mid(AppV_AppID, InStr(AppV_AppID, "_") + 1)
 
-                AppV_ps.AddCommand("Get-AppVServerPackage").AddParameter("PackageId", AppV_GUID)
+                    AppV_ps.AddCommand("Get-AppVServerPackage").AddParameter("PackageId", AppV_GUID)
 
-                Dim AppV_PSOutput_PackageInfo As Collections.ObjectModel.Collection(Of PSObject)
-                AppV_PSOutput_PackageInfo = AppV_ps.Invoke()
-                AppV_ps.Commands.Clear()
+                    Dim AppV_PSOutput_PackageInfo As Collections.ObjectModel.Collection(Of PSObject)
+                    AppV_PSOutput_PackageInfo = AppV_ps.Invoke()
+                    AppV_ps.Commands.Clear()
 
-                For Each AppV_objItem_packageinfo In AppV_PSOutput_PackageInfo
+                    For Each AppV_objItem_packageinfo In AppV_PSOutput_PackageInfo
 
-                    Dim str_Versions = AppV_objItem_packageinfo.Members("ID").Value.ToString
+                        Dim str_Versions = AppV_objItem_packageinfo.Members("ID").Value.ToString
 
-                    If str_Versions.Equals(AppV_AppID) Then
-                        Dim appvnameinfo = AppV_objItem_packageinfo.Members("Name").Value.ToString
-                        ' The package name, when one matches, comes before the Citrix details as
-                        ' the heading of the entry.
-                        writeTB("H3", "App-V Package:" & vbTab & appvnameinfo & vbNewLine)
-                    End If
+                        If str_Versions.Equals(AppV_AppID) Then
+                            Dim appvnameinfo = AppV_objItem_packageinfo.Members("Name").Value.ToString
+                            ' The package name, when one matches, comes before the Citrix details as
+                            ' the heading of the entry.
+                            writeTB("H3", "App-V Package:" & vbTab & appvnameinfo & vbNewLine)
+                        End If
 
-                Next 'Package Versions
+                    Next 'Package Versions
+                End If
 
                 writeTB("NT", "Citrix Application:" & vbTab & reportstr_display_name & vbNewLine)
                 writeTB("NT", "Enabled:" & vbTab & vbTab & reportstr_enabled & vbNewLine)
@@ -546,8 +551,8 @@ Partial Public Class Form1
             Case Is = "True"
                 PowerShellHost.AddScript("Set-XAApplication " & str_CTXAPPID & " -Enabled 0")
                 str_CTX_title = "False"
-                ' The button caption changes before Invoke runs, while the label below changes
-                ' only if Invoke does not throw.
+                ' The button caption changes before Invoke runs, and goes back if Invoke throws;
+                ' the label below changes only if Invoke does not throw.
                 Button_CTXENDIS.Text = "Enable"
             Case Is = "False"
                 PowerShellHost.AddScript("Set-XAApplication " & str_CTXAPPID & " -Enabled  1")
@@ -559,7 +564,8 @@ Partial Public Class Form1
             Label_CTXENABLED.Text = str_CTX_title
             Logit("Application ID: " & str_CTXAPPID & " Enabled: " & str_CTX_title)
         Catch ex As Exception
-
+            ' The state did not change, so the caption goes back to what it offered before.
+            If str_CTX_title <> "" Then Button_CTXENDIS.Text = If(str_CTX_title = "True", "Enable", "Disable")
         End Try
 
         ' Cleared whether Invoke succeeded or failed, so a failed toggle is not rerun by the next

@@ -45,6 +45,9 @@ Partial Public Class Form1
                         End If
                 End Select
             Next
+            ' A matched Shortcut with no Icon after its Target leaves the marker; it is dropped so
+            ' that no later Shortcut or class is read as this target's icon.
+            diconpath = ""
         Next
 
         Dim iClass As XmlNodeList = xdoc.GetElementsByTagName("appv:Class")
@@ -73,6 +76,8 @@ Partial Public Class Form1
                     diconpath = Mid(diconpath, 1, icpos + 3)
 
                 End If
+                ' As for a Shortcut, with no ".ico" name left the target's own file name is used.
+                If Not diconpath.EndsWith("ico") Then diconpath = Mid(mytarget, InStrRev(mytarget, "\") + 1)
                 Return diconpath
 
             End If
@@ -93,7 +98,7 @@ Partial Public Class Form1
         com = Replace(com, "[{CommonMusic}]", Environment.GetFolderPath(Environment.SpecialFolder.CommonMusic))
         com = Replace(com, "[{CommonPictures}]", Environment.GetFolderPath(Environment.SpecialFolder.CommonPictures))
         com = Replace(com, "[{CommonVideo}]", Environment.GetFolderPath(Environment.SpecialFolder.CommonVideos))
-        com = Replace(com, "[{Downloads}]", Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
+        com = Replace(com, "[{Downloads}]", IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "Downloads"))
         com = Replace(com, "[{Local AppData}]", Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData))
         com = Replace(com, "[{My Music}]", Environment.GetFolderPath(Environment.SpecialFolder.MyMusic))
         com = Replace(com, "[{My Pictures}]", Environment.GetFolderPath(Environment.SpecialFolder.MyPictures))
@@ -125,10 +130,11 @@ Partial Public Class Form1
         startInfo.UseShellExecute = False
         Dim myprocess As Process = Nothing
         Try
-            ' A failed start is swallowed. myprocess stays Nothing, so the wait is skipped and the
+            ' A failed start is told. myprocess stays Nothing, so the wait is skipped and the
             ' button is still re-enabled.
             myprocess = Process.Start(startInfo)
         Catch ex As Exception
+            MsgBox("Unable to start AppV5Browser.exe. " & ex.Message, vbOKOnly + vbExclamation)
         End Try
         If myprocess IsNot Nothing Then
             ' Waits until the browser shows a titled main window or exits. Refresh is needed
@@ -136,6 +142,7 @@ Partial Public Class Form1
             While Not myprocess.HasExited AndAlso myprocess.MainWindowTitle.Length <= 0
                 myprocess.Refresh()
             End While
+            myprocess.Dispose()
         End If
         Button_AppVPackView.Enabled = True
         Me.Cursor = Cursors.Default

@@ -15,6 +15,7 @@ Public Module App
 
     ''' <summary>Starts the program unless it runs, and answers the licence message of its load.</summary>
     Public Sub Start()
+        failure = Nothing
         If Form IsNot Nothing AndAlso Not Form.IsDisposed Then Return
         Environment.SetEnvironmentVariable("XENAPPVSYNC_STANDIN_DATA", Data)
         Dim program As New Thread(Sub() GetType(Form1).Assembly.EntryPoint.Invoke(Nothing, {New String() {}}))
@@ -55,12 +56,15 @@ Public Module App
         Return target.EndInvoke(target.BeginInvoke(work))
     End Function
 
-    ''' <summary>Starts work that opens a modal dialog, without waiting for it.</summary>
+    ''' <summary>Starts work that opens a modal dialog, without waiting for it. Mono drops the exception of
+    ''' posted work that is never ended, so it is kept here for Done.</summary>
     Public Sub Post(work As Action)
         Interlocked.Increment(posted)
         Form.BeginInvoke(Sub()
                              Try
                                  work()
+                             Catch ex As Exception
+                                 failure = ex
                              Finally
                                  Interlocked.Decrement(posted)
                              End Try
@@ -68,14 +72,25 @@ Public Module App
     End Sub
 
     Private posted As Integer
+    Private failure As Exception
 
-    ''' <summary>Waits until the posted work has run to its end.</summary>
+    ''' <summary>Waits until the posted work has run to its end, and fails as it failed.</summary>
     Public Sub Done()
         Dim deadline As Date = Date.Now.AddMinutes(1)
         Do While posted > 0 AndAlso Date.Now < deadline
             Thread.Sleep(50)
         Loop
         If posted > 0 Then Throw New TimeoutException("The posted work did not end.")
+        Dim failed As Exception = Interlocked.Exchange(failure, Nothing)
+        If failed IsNot Nothing Then Throw New InvalidOperationException("The posted work failed.", failed)
+    End Sub
+
+    ''' <summary>Changes the farm behind the program's back, as another administrator does, in the stand-in's data.</summary>
+    Public Sub ChangeFarm(change As Action(Of XElement))
+        Dim file As String = IO.Path.Combine(Data, "farm.xml")
+        Dim farm As XDocument = XDocument.Load(file)
+        change(farm.Root)
+        farm.Save(file)
     End Sub
 
     ''' <summary>Selects the farm tree's node with that name (id or folder path).</summary>

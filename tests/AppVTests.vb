@@ -35,6 +35,11 @@ Public Class AppVTests
         Assert.StartsWith("file:///", App.UI(Function() App.Form.Label_APPVPackageURL.Text))
         Assert.Equal({"ACME\Archive Users", "ACME\Helpdesk"}, App.Texts(App.Form.ListBox_AppVUsers))
         Assert.Equal({"7-Zip File Manager"}, App.Texts(App.Form.ListView_AppVCTXApps))
+        ' The farm's session drops while the farm still reads as connected.
+        App.UI(Sub() App.Form.xarunspace.Dispose())
+        App.SelectAppV(Gimp)
+        Assert.Equal("GIMP 2", App.UI(Function() App.Form.Label_APPVPROPS.Text))
+        Assert.Empty(App.Texts(App.Form.ListView_AppVCTXApps))
     End Sub
 
     <Fact>
@@ -58,6 +63,7 @@ Public Class AppVTests
         Assert.Contains("Paint.NET", report)
         Assert.DoesNotContain("GIMP", report)
         Assert.Contains("Application Name:" & vbTab & "7-Zip File Manager", report)
+        App.ChangeFarm(Sub(farm) farm.<Application>.Single(Function(a) a.@ApplicationId = "107").@Description = "Paint.NET")
         report = App.Report(Sub()
                                 App.Form.RadioButton_AppVRep2.Checked = True
                                 App.Form.Button_AppVReport.PerformClick()

@@ -31,6 +31,7 @@ Public Class RuleTests
     <InlineData("[{ProgramFilesX86}]\Pkg\plain.exe", "plain.ico")>
     <InlineData("[{ProgramFilesX86}]\Pkg\noicon.exe", "noicon.exe")>
     <InlineData("[{ProgramFilesX86}]\Pkg\server.exe", "server.ico")>
+    <InlineData("[{ProgramFilesX86}]\Pkg\comsrv.exe", "comsrv.exe")>
     <InlineData("[{ProgramFilesX86}]\Pkg\other.exe", "Notfound")>
     Public Sub ManifestIconsAreFoundByShortcutThenByClass(target As String, icon As String)
         App.Start()
@@ -41,6 +42,7 @@ Public Class RuleTests
                     <appv:Extension><appv:Shortcut><appv:Target>[{ProgramFilesX86}]\Pkg\plain.exe</appv:Target><appv:Icon>[{Windows}]\plain.ico</appv:Icon></appv:Shortcut></appv:Extension>
                     <appv:Extension><appv:Shortcut><appv:Target>[{ProgramFilesX86}]\Pkg\noicon.exe</appv:Target><appv:Icon>[{ProgramFilesX86}]\Pkg\noicon.exe</appv:Icon></appv:Shortcut></appv:Extension>
                     <appv:Extension><appv:COM><appv:Class><appv:LocalServer><appv:Path>[{ProgramFilesX86}]\Pkg\server.exe</appv:Path></appv:LocalServer><appv:DefaultIcon>[{ProgramFilesX86}]\Pkg\server.ico,1</appv:DefaultIcon></appv:Class></appv:COM></appv:Extension>
+                    <appv:Extension><appv:COM><appv:Class><appv:LocalServer><appv:Path>[{ProgramFilesX86}]\Pkg\comsrv.exe</appv:Path></appv:LocalServer><appv:DefaultIcon>[{ProgramFilesX86}]\Pkg\comsrv.exe,1</appv:DefaultIcon></appv:Class></appv:COM></appv:Extension>
                 </appv:Extensions>
             </Package>.ToString())
         Assert.Equal(icon, App.Form.GetMyIcon(target))

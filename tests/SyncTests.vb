@@ -2,12 +2,17 @@ Public Class SyncTests
     Private Const NotepadOld As String = "5f1c2a3e-1111-4c6b-9a1e-0a0a0a0a0a01_9e0b7d10-1111-4f00-8a00-000000000003"
     Private Const NotepadNew As String = "5f1c2a3e-1111-4c6b-9a1e-0a0a0a0a0a01_9e0b7d10-1111-4f00-8a00-000000000007"
 
-    <Fact>
-    Public Sub J15_PublishRefusesBadInputThenCreatesTheApplicationWithTheEntitledGroups()
+    ''' <summary>Selects VLC's shortcut and opens the publish dialog.</summary>
+    Private Function OpenPublish() As Dialog_Props
         App.Connect()
         App.SelectAppV("[{Common Programs}]\VideoLAN\VLC media player.lnk")
         App.Post(Sub() App.Form.Button_Publish.PerformClick())
-        Dim dialog As Dialog_Props = App.WaitFor(Of Dialog_Props)(Function(d) True)
+        Return App.WaitFor(Of Dialog_Props)(Function(d) True)
+    End Function
+
+    <Fact>
+    Public Sub J15_PublishRefusesBadInputThenCreatesTheApplicationWithTheEntitledGroups()
+        Dim dialog As Dialog_Props = OpenPublish()
         Assert.Equal("VLC media player", App.OnUI(dialog, New Func(Of String)(Function() dialog.TextBox_DisplayName.Text)))
         App.OnUI(dialog, New Action(Sub() dialog.TextBox_DisplayName.Text = ""))
         dialog.BeginInvoke(New Action(Sub() dialog.OK_Button.PerformClick()))
@@ -23,6 +28,8 @@ Public Class SyncTests
         Assert.Contains("You must select at least one XenApp Server or Worker Group", App.Answer("OK"))
         App.OnUI(dialog, New Action(Sub()
                           dialog.ListBox_selCTXWGroups.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "App-V Servers").Checked = True
+                          dialog.TextBox_ClientFolder.Text = "Media (x64)"
+                          dialog.TextBox_StartMenuFolder.Text = "Media: Video"
                           dialog.OK_Button.PerformClick()
                       End Sub))
         Assert.Contains("""VLC media player"" created successfully", App.Answer("OK"))
@@ -32,6 +39,20 @@ Public Class SyncTests
         Assert.StartsWith("XDAppVLauncher.exe ", App.UI(Function() App.Form.Label_CTXCOmm.Text))
         Assert.Equal({"ACME\Media Users"}, App.Texts(App.Form.ListBox_CTXUsers))
         Assert.Equal({"App-V Servers"}, App.Texts(App.Form.ListBox_CTXWGroups))
+        Assert.Equal("Media x64|Media Video", App.UI(Function() App.Form.Label_CTXClientFolder.Text & "|" & App.Form.Label_CTXStartMenuFolder.Text))
+    End Sub
+
+    <Fact>
+    Public Sub J15_PublishToAFolderDeletedMeanwhileIsToldItFailed()
+        Dim dialog As Dialog_Props = OpenPublish()
+        App.OnUI(dialog, New Action(Sub()
+                          dialog.TreeView_XA6Folders.SelectedNode = dialog.TreeView_XA6Folders.Nodes.Find("Applications/Utilities", True)(0)
+                          dialog.ListBox_selCTXWGroups.Items(0).Checked = True
+                      End Sub))
+        App.ChangeFarm(Sub(farm) farm.Elements().Where(Function(e) e.@FolderPath = "Applications/Utilities").Remove())
+        dialog.BeginInvoke(New Action(Sub() dialog.OK_Button.PerformClick()))
+        Assert.Contains("Failed to create application", App.Answer("OK"))
+        App.Done()
     End Sub
 
     ''' <summary>Right-clicks the application and uses Find App-V Package.</summary>
@@ -40,6 +61,7 @@ Public Class SyncTests
         App.MenuOnNode(id, Function() App.Form.FindAppVPackageToolStripMenuItem)
     End Sub
 
+    ''' <summary>The newer version's Id is 10, after the current 3 as a number but not as text.</summary>
     <Fact>
     Public Sub J16_FindSelectsThePackageAndOffersTheNewerVersion()
         App.Connect()
@@ -58,11 +80,25 @@ Public Class SyncTests
         Assert.Contains("not related to an App-V package", App.Answer("OK"))
     End Sub
 
+    ''' <summary>A package that evaluation mode does not list, a version since deleted from the server
+    ''' (whose newer version is offered and cancelled), and a description that names no package.</summary>
     <Fact>
-    Public Sub J16_FindOnAPackageThatEvaluationModeDoesNotListIsTold()
+    Public Sub J16_FindOnAPackageItCannotListIsTold()
         App.Connect()
         FindPackage("107")
         Assert.Contains("Unable to locate App-V package", App.Answer("OK"))
+        App.Done()
+        App.ChangeFarm(Sub(farm)
+                           farm.<Application>.Single(Function(a) a.@ApplicationId = "105").@Description = "Notepad++:5f1c2a3e-1111-4c6b-9a1e-0a0a0a0a0a01_8"
+                           farm.<Application>.Single(Function(a) a.@ApplicationId = "106").@Description = "7-Zip File Manager"
+                       End Sub)
+        FindPackage("105")
+        Assert.Contains("Unable to locate App-V package", App.Answer("OK"))
+        Assert.Contains("An update is available", App.Answer("Cancel"))
+        App.Done()
+        FindPackage("106")
+        Assert.Contains("Cannot find the current package or any updates", App.Answer("OK"))
+        App.Done()
     End Sub
 
     <Fact>
@@ -73,7 +109,7 @@ Public Class SyncTests
         App.Done()
         App.UI(Sub() App.Form.Button_SyncPack.PerformClick())
         Assert.Equal("105", App.UI(Function() App.Form.TreeView_XA6Farm.SelectedNode.Name))
-        Assert.Equal("Notepad++:5f1c2a3e-1111-4c6b-9a1e-0a0a0a0a0a01_7", App.UI(Function() App.Form.Label_CTXDESC.Text))
+        Assert.Equal("Notepad++:5f1c2a3e-1111-4c6b-9a1e-0a0a0a0a0a01_10", App.UI(Function() App.Form.Label_CTXDESC.Text))
         Assert.Equal({"ACME\Developers", "ACME\Notepad Users"}, App.Texts(App.Form.ListBox_CTXUsers))
         Assert.Contains("Removing ""ACME\Former Staff""", App.Logged())
     End Sub
@@ -81,6 +117,7 @@ Public Class SyncTests
     <Fact>
     Public Sub J18_SynchroniseAssignedGroupsGivesEveryAppVApplicationItsEntitlements()
         App.Connect()
+        App.ChangeFarm(Sub(farm) farm.<Application>.Single(Function(a) a.@ApplicationId = "107").@Description = "Paint.NET")
         App.MenuOnNode("Applications/App-V", Function() App.Form.ToolStripMenuItem1)
         Assert.Contains("Synchronisation complete", App.Answer("OK"))
         App.Done()
@@ -88,6 +125,8 @@ Public Class SyncTests
         Assert.Equal({"ACME\Notepad Users"}, App.Texts(App.Form.ListBox_CTXUsers))
         App.SelectFarm("106")
         Assert.Equal({"ACME\Archive Users", "ACME\Helpdesk"}, App.Texts(App.Form.ListBox_CTXUsers))
+        App.SelectFarm("107")
+        Assert.Equal({"ACME\Paint Users"}, App.Texts(App.Form.ListBox_CTXUsers))
         Assert.EndsWith("Synchronisation Complete" & vbNewLine, App.Logged())
     End Sub
 
