@@ -515,7 +515,7 @@ Partial Public Class Form1
             ' This constructor reads icon files only. Any other file throws, leaving currenticon
             ' empty for the fallback below.
             Dim appIcon As New Icon(str_icon, 32, 32)
-            currenticon = ConvertToByteArray(appIcon)
+            currenticon = ConvertToBase64String(appIcon)
             PictureBox_appicon.Image = appIcon.ToBitmap
             appIcon.Dispose()
         Catch ex As Exception
@@ -541,7 +541,7 @@ Partial Public Class Form1
                     ' FromHandle does not own GetHicon's handle, so it is destroyed below.
                     Dim hIcon As IntPtr = icoBmp.GetHicon
                     Dim ConvIcon As Icon = Drawing.Icon.FromHandle(hIcon)
-                    currenticon = ConvertToByteArray(ConvIcon)
+                    currenticon = ConvertToBase64String(ConvIcon)
 
                     shellIcon.Dispose()
                     myIcon.Dispose()
@@ -557,9 +557,9 @@ Partial Public Class Form1
     End Function
 
     ''' <summary>
-    ''' The result is the Base64 text of the icon saved in .ico format, not a byte array.
+    ''' The icon saved in .ico format, as Base64 text.
     ''' </summary>
-    Function ConvertToByteArray(ByVal value As Icon)
+    Function ConvertToBase64String(ByVal value As Icon)
         Using memoryStream As New MemoryStream
             value.Save(memoryStream)
             Return Convert.ToBase64String(memoryStream.ToArray)

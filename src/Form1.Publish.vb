@@ -358,7 +358,7 @@ Partial Public Class Form1
         Return sb.ToString
     End Function
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button_RefreshAppV.Click
+    Private Sub Button_RefreshAppV_Click(sender As Object, e As EventArgs) Handles Button_RefreshAppV.Click
         ' The package properties panel is hidden while the App-V connection is rebuilt.
         Panel_APPVPROPS.Visible = False
         Cursor = Cursors.WaitCursor

@@ -130,7 +130,7 @@ Partial Public Class Form1
 
     End Function
 
-    Private Sub Button_Report_Click(sender As Object, e As EventArgs) Handles Button_CTXReport.Click
+    Private Sub Button_CTXReport_Click(sender As Object, e As EventArgs) Handles Button_CTXReport.Click
         If Label_CTXFarm.Text.ToString <> "Disconnected" Then
             Try
                 ' Disposing the default instance makes the next use of Dialog_Report build a fresh

@@ -225,7 +225,7 @@ Partial Public Class Form1
         tempwdir = IO.Path.Combine(tempfolder, "XenAppVSync")
         str_logfile = tempwdir & "\XenAppVSync.log"
         LogFile()
-        defaulticon = ConvertToByteArray(Me.Icon)
+        defaulticon = ConvertToBase64String(Me.Icon)
         lic_check("")
         CanvasWidth = Me.Width
         CanvasHeight = Me.Height
