@@ -17,7 +17,7 @@ Partial Public Class Form1
         Dim app_ps_Members As PSMemberInfoCollection(Of PSMemberInfo)
 
 
-        Dim AppID, Browsername, AppName As String
+        Dim AppID, Browsername, AppDesc As String
 
         Logit("Synchronising Applications " & vbCrLf & vbCrLf)
 
@@ -34,15 +34,15 @@ Partial Public Class Form1
 
             'Read Current Published Application Details
             AppID = app_ps_Members("ApplicationId").Value.ToString
-            AppName = app_ps_Members("Description").Value.ToString
+            AppDesc = app_ps_Members("Description").Value.ToString
             ' The package name is the text after the last ":" and before the last "_". For
             ' example, a description "App:Office_2" gives AppPkgID "Office" and AppPkgVerID "2".
             ' With no ":", the whole description is used. A description with no "_" after its
             ' last ":" names no package, so that application and its accounts are left as they are.
-            Dim AppPkgID As String = Mid(AppName, InStrRev(AppName, ":") + 1)
+            Dim AppPkgID As String = Mid(AppDesc, InStrRev(AppDesc, ":") + 1)
             If InStr(AppPkgID, "_") = 0 Then Continue For
             AppPkgID = Mid(AppPkgID, 1, InStrRev(AppPkgID, "_") - 1)
-            Dim AppPkgVerID As String = Mid(AppName, InStrRev(AppName, "_") + 1)
+            Dim AppPkgVerID As String = Mid(AppDesc, InStrRev(AppDesc, "_") + 1)
             Browsername = app_ps_Members("Browsername").Value.ToString
 
             Logit(vbCrLf & "Updating AppID: " & AppID & "    DisplayName: " & app_ps_Members("DisplayName").Value.ToString)
@@ -154,7 +154,7 @@ Partial Public Class Form1
 
 
     Sub AddSrv()
-        Dim AppName, Browsername, PubAppID As String
+        Dim AppName, AppNodeName, PubAppID As String
         Dim coll As Collection(Of PSObject)
 
         ' This is a probe. With no selected node it throws, and the method exits without doing
@@ -177,7 +177,7 @@ Partial Public Class Form1
             End Try
 
             With TreeView_XA6Farm.SelectedNode()
-                Browsername = .Name.ToString()
+                AppNodeName = .Name.ToString()
                 AppName = .Text.ToString()
                 ' The application ID is taken from the label, so it must already hold the ID of
                 ' the selected node.
@@ -281,8 +281,8 @@ Partial Public Class Form1
 
             buildCXtree()
             ' The tree is rebuilt, so the application is reselected by its node Name, which is the
-            ' browser name. If no node matches, node(0) throws.
-            Dim node As TreeNode() = TreeView_XA6Farm.Nodes.Find(Browsername, True)
+            ' application id. If no node matches, node(0) throws.
+            Dim node As TreeNode() = TreeView_XA6Farm.Nodes.Find(AppNodeName, True)
             TreeView_XA6Farm.SelectedNode = node(0)
             TreeView_XA6Farm.Select()
 
@@ -293,7 +293,7 @@ Partial Public Class Form1
     End Sub
 
     Sub RemSrv()
-        Dim AppName, Browsername, PubAppID As String
+        Dim AppName, AppNodeName, PubAppID As String
 
         Try
             TreeView_XA6Farm.SelectedNode.Name.ToString()
@@ -311,7 +311,7 @@ Partial Public Class Form1
             End Try
 
             With TreeView_XA6Farm.SelectedNode()
-                Browsername = .Name.ToString()
+                AppNodeName = .Name.ToString()
                 AppName = .Text.ToString()
                 PubAppID = Label_CTXAPPID.Text.ToString()
 
@@ -398,7 +398,7 @@ Partial Public Class Form1
             End If
 
             buildCXtree()
-            Dim node As TreeNode() = TreeView_XA6Farm.Nodes.Find(Browsername, True)
+            Dim node As TreeNode() = TreeView_XA6Farm.Nodes.Find(AppNodeName, True)
             TreeView_XA6Farm.SelectedNode = node(0)
             TreeView_XA6Farm.Select()
 
@@ -407,7 +407,7 @@ Partial Public Class Form1
 
     Sub DeletePubApp()
 
-        Dim AppName, Browsername, PubAppID, ParentNodeName As String
+        Dim AppName, AppNodeName, PubAppID, ParentNodeName As String
 
         Try
             TreeView_XA6Farm.SelectedNode.Name.ToString()
@@ -419,7 +419,7 @@ Partial Public Class Form1
         If TreeView_XA6Farm.SelectedNode.Tag = "Application" Then
 
             With TreeView_XA6Farm.SelectedNode()
-                Browsername = .Name.ToString()
+                AppNodeName = .Name.ToString()
                 AppName = .Text.ToString()
                 ' The parent name is captured now because the application node disappears when the
                 ' tree is rebuilt after deletion.
@@ -583,12 +583,12 @@ Partial Public Class Form1
     Function GetRegisteredApplication(ByVal FileExtension As String) As String
         'Retrieve the application that is set as the default for opening a file extension
         Try
-            Dim foo As String
+            Dim dotExtension As String
             ' Both "txt" and ".txt" are accepted.
             If FileExtension.StartsWith(".") Then
-                foo = FileExtension
+                dotExtension = FileExtension
             Else
-                foo = "." & FileExtension
+                dotExtension = "." & FileExtension
             End If
             'Find the Application that is registered for this file type
             Dim programName As String
@@ -596,7 +596,7 @@ Partial Public Class Form1
             Dim regKey As Microsoft.Win32.RegistryKey
             Try
                 regKey = Registry.ClassesRoot
-                With regKey.OpenSubKey(foo)
+                With regKey.OpenSubKey(dotExtension)
                     programName = .GetValue(Nothing).ToString()
                     'Close the key of the first file extension
                     .Close()

@@ -334,10 +334,10 @@ Partial Public Class Form1
                             image_index = 8
                         End If
                     End If
-                    Dim list_item_ = ListView_Appfolder.Items.Add(P.Members("DisplayName").Value.ToString, image_index)
+                    Dim list_item = ListView_Appfolder.Items.Add(P.Members("DisplayName").Value.ToString, image_index)
                     ' The item's Name holds the application id, so items can be found by id rather
                     ' than by display name.
-                    list_item_.Name = P.Members("ApplicationID").Value.ToString
+                    list_item.Name = P.Members("ApplicationID").Value.ToString
                 Next
                 Label_CTXAppfolder.Text = prop_id
 
@@ -355,9 +355,9 @@ Partial Public Class Form1
                     'image display
                     Dim image_index As Integer = 1
                     ' default server
-                    Dim list_item_ = ListView_SRVFolder.Items.Add(P.Members("ServerName").Value.ToString, image_index)
+                    Dim list_item = ListView_SRVFolder.Items.Add(P.Members("ServerName").Value.ToString, image_index)
                     ' The item's Name holds the server id.
-                    list_item_.Name = P.Members("ServerID").Value.ToString
+                    list_item.Name = P.Members("ServerID").Value.ToString
                 Next
 
 
@@ -378,8 +378,8 @@ Partial Public Class Form1
                     'image display
                     Dim image_index As Integer = 1
                     ' default server
-                    Dim list_item_ = ListView_SRVFolder.Items.Add(P.Members("ServerName").Value.ToString, image_index)
-                    list_item_.Name = P.Members("ServerID").Value.ToString
+                    Dim list_item = ListView_SRVFolder.Items.Add(P.Members("ServerName").Value.ToString, image_index)
+                    list_item.Name = P.Members("ServerID").Value.ToString
                 Next
 
 
@@ -398,9 +398,9 @@ Partial Public Class Form1
                     'image display
                     Dim image_index As Integer = 10
 
-                    Dim list_item_ = ListView_WGFolder.Items.Add(P.Members("WorkerGroupName").Value.ToString, image_index)
+                    Dim list_item = ListView_WGFolder.Items.Add(P.Members("WorkerGroupName").Value.ToString, image_index)
                     ' The item's Name holds the worker group id.
-                    list_item_.Name = P.Members("WorkerGroupID").Value.ToString
+                    list_item.Name = P.Members("WorkerGroupID").Value.ToString
 
                 Next
 
@@ -420,8 +420,8 @@ Partial Public Class Form1
                     'image display
                     Dim image_index As Integer = 10
 
-                    Dim list_item_ = ListView_WGFolder.Items.Add(P.Members("WorkerGroupName").Value.ToString, image_index)
-                    list_item_.Name = P.Members("WorkerGroupID").Value.ToString
+                    Dim list_item = ListView_WGFolder.Items.Add(P.Members("WorkerGroupName").Value.ToString, image_index)
+                    list_item.Name = P.Members("WorkerGroupID").Value.ToString
 
                 Next
 

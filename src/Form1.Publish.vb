@@ -44,14 +44,14 @@ Partial Public Class Form1
         ' Becomes the application Description as "node text:PackageGuid_PackageID". FindPackage
         ' and Button_SyncPack split this text on the last ':' and the last '_', so the format has
         ' to stay as it is.
-        Dim str_args As String = TreeView_AppV.SelectedNode.Text.ToString & ":" & _
+        Dim str_descript As String = TreeView_AppV.SelectedNode.Text.ToString & ":" & _
                 Label_APPVPAckageGUID.Text.ToString & "_" & _
             Label_APPVPAckageID.Text.ToString
 
-        Dim vsname As String = TreeView_AppV.SelectedNode.Text.ToString
+        Dim str_args As String = TreeView_AppV.SelectedNode.Text.ToString
         ' UTF-8 then Base64, so the launcher argument holds only letters, digits, '+', '/' and
         ' '='. For example "Notepad" becomes "Tm90ZXBhZA==".
-        vsname = Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(vsname))
+        str_args = Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(str_args))
 
         Dim str_displayname = stripchars(Dialog_Props.TextBox_DisplayName.Text.ToString)
         Dim str_clientfolder = ""
@@ -140,15 +140,14 @@ Partial Public Class Form1
         Try : CXappfolder = Dialog_Props.TreeView_XA6Folders.Tag.ToString : Catch ex As Exception : End Try
         If CXappfolder.ToString.Count = 0 Then CXappfolder = "Applications"
 
-        ' Arguments are positional. str_args goes into the str_descript slot and vsname goes into
-        ' the str_args slot, so the package text becomes the Description and the Base64 name
+        ' Arguments are positional, so the package text becomes the Description and the Base64 name
         ' becomes the launcher argument.
         Dim createapp = createxenapp(str_ApplicationType,
                                     str_displayname,
                                     str_browsername,
                                     str_Enabled,
+                                    str_descript,
                                     str_args,
-                                    vsname,
                                     CXappfolder,
                                     str_icondata,
                                     str_clientfolder,
@@ -549,8 +548,8 @@ Partial Public Class Form1
         ' Keeps the Description up to and including the last '_' and appends the selected package
         ' ID. For example "Pkg:abc_7" with ID 9 becomes "Pkg:abc_9", which FindPackage then reads
         ' as the current version.
-        Dim Str_APPID As String = Mid(Label_CTXDESC.Text, 1, InStrRev(Label_CTXDESC.Text, "_"))
-        Str_APPID = Str_APPID & Label_APPVPAckageID.Text.ToString
+        Dim Str_NEWDesc As String = Mid(Label_CTXDESC.Text, 1, InStrRev(Label_CTXDESC.Text, "_"))
+        Str_NEWDesc = Str_NEWDesc & Label_APPVPAckageID.Text.ToString
 
         Dim Str_APPCTXID As String = Label_CTXAPPID.Text.ToString
         Dim Str_NEWBrName As String = Label_CTXBrName.Text.ToString
@@ -563,7 +562,7 @@ Partial Public Class Form1
         Logit("Synchronising Package GUID" & Label_APPVPAckageGUID.Text.ToString)
         PowerShellHost.AddScript("Set-XAApplication" &
                      " -Browsername " & """" & psescape(Str_NEWBrName) & """" &
-                     " -Description " & """" & psescape(Str_APPID) & """")
+                     " -Description " & """" & psescape(Str_NEWDesc) & """")
         Dim result As Collections.ObjectModel.Collection(Of PSObject)
         result = PowerShellHost.Invoke() : PowerShellHost.Commands.Clear()
 

@@ -205,16 +205,16 @@ Partial Public Class Form1
                 For Each objItem_appinfo In PSOutput_AppInfo
                     rawData = objItem_appinfo.Members("IconData").Value
                 Next
-                Dim str_memstream As New MemoryStream(rawData, 0, rawData.Length)
-                str_memstream.Write(rawData, 0, rawData.Length)
+                Dim memstream As New MemoryStream(rawData, 0, rawData.Length)
+                memstream.Write(rawData, 0, rawData.Length)
                 ' The Write leaves the stream at its end, so it is rewound before the image is read.
-                str_memstream.Position = 0
-                Dim decoded As Image = Image.FromStream(str_memstream)
+                memstream.Position = 0
+                Dim decoded As Image = Image.FromStream(memstream)
 
                 ' Scaled to 32x32 so the icons line up in the report whatever size the server
                 ' returns. The scaled copy stays, because the clipboard holds it for the paste.
                 bmp_img = New Bitmap(decoded, 32, 32)
-                decoded.Dispose() : str_memstream.Dispose()
+                decoded.Dispose() : memstream.Dispose()
 
                 writeTB("H3", vbTab & vbTab & vbTab)
                 Clipboard.SetDataObject(bmp_img)
@@ -545,27 +545,27 @@ Partial Public Class Form1
     Public Function enabledisableCTXApp()
         Dim str_CTXAPPID As String = Label_CTXAPPID.Text.ToString
         Dim str_CTX_Enabled As String = Label_CTXENABLED.Text.ToString
-        Dim str_CTX_title As String = ""
+        Dim str_CTX_NewEnabled As String = ""
 
         Select Case str_CTX_Enabled
             Case Is = "True"
                 PowerShellHost.AddScript("Set-XAApplication " & str_CTXAPPID & " -Enabled 0")
-                str_CTX_title = "False"
+                str_CTX_NewEnabled = "False"
                 ' The button caption changes before Invoke runs, and goes back if Invoke throws;
                 ' the label below changes only if Invoke does not throw.
                 Button_CTXENDIS.Text = "Enable"
             Case Is = "False"
                 PowerShellHost.AddScript("Set-XAApplication " & str_CTXAPPID & " -Enabled  1")
-                str_CTX_title = "True"
+                str_CTX_NewEnabled = "True"
                 Button_CTXENDIS.Text = "Disable"
         End Select
         Try
             PowerShellHost.Invoke()
-            Label_CTXENABLED.Text = str_CTX_title
-            Logit("Application ID: " & str_CTXAPPID & " Enabled: " & str_CTX_title)
+            Label_CTXENABLED.Text = str_CTX_NewEnabled
+            Logit("Application ID: " & str_CTXAPPID & " Enabled: " & str_CTX_NewEnabled)
         Catch ex As Exception
             ' The state did not change, so the caption goes back to what it offered before.
-            If str_CTX_title <> "" Then Button_CTXENDIS.Text = If(str_CTX_title = "True", "Enable", "Disable")
+            If str_CTX_NewEnabled <> "" Then Button_CTXENDIS.Text = If(str_CTX_NewEnabled = "True", "Enable", "Disable")
         End Try
 
         ' Cleared whether Invoke succeeded or failed, so a failed toggle is not rerun by the next

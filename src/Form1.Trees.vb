@@ -17,7 +17,7 @@ Partial Public Class Form1
         PowerShellHost.AddScript("Get-XAFarm")
         Dim str_FolderPath, str_ParentNode, str_Name As String
         Dim trnode_returned As TreeNode
-        Dim str_AppDisplayName, str_AppName, str_AppID, str_FolderID, str_ServerID As String
+        Dim str_AppDisplayName, str_AppID, str_FolderID, str_ServerID As String
         'checking XenApp Farm
         Try
             c_reccol = PowerShellHost.Invoke
@@ -139,11 +139,11 @@ Partial Public Class Form1
         ' its FolderPath by Name.
         For Each c_recrow In c_reccol
             str_ParentNode = c_recrow.Members.Item("FolderPath").Value.ToString
-            str_AppName = c_recrow.Members.Item("ApplicationID").Value.ToString
+            str_AppID = c_recrow.Members.Item("ApplicationID").Value.ToString
 
             trnode_returned = TreeView_XA6Farm.Nodes.Find(str_ParentNode, True)(0)
-            trnode_Application = trnode_returned.Nodes.Add(str_AppName)
-            trnode_Application.Name = str_AppName
+            trnode_Application = trnode_returned.Nodes.Add(str_AppID)
+            trnode_Application.Name = str_AppID
             trnode_Application.Text = c_recrow.Members.Item("DisplayName").Value.ToString
             trnode_Application.ImageIndex = 2
             trnode_Application.SelectedImageIndex = 2
