@@ -535,8 +535,7 @@ Partial Public Class Form1
                     ' resized to 32x32.
                     Dim shellIcon As Icon = Icon.ExtractAssociatedIcon(f.FullName)
                     Dim myIcon As Icon = New Icon(shellIcon, 32, 32)
-                    Dim icoBmp As New Bitmap(32, 32)
-                    icoBmp = myIcon.ToBitmap
+                    Dim icoBmp As Bitmap = myIcon.ToBitmap
                     PictureBox_appicon.Image = icoBmp
                     ' FromHandle does not own GetHicon's handle, so it is destroyed below.
                     Dim hIcon As IntPtr = icoBmp.GetHicon
@@ -567,11 +566,9 @@ Partial Public Class Form1
     End Function
 
     Function imagetobase64string(ByVal img As Image, ByVal format As ImageFormat) As String
-        Dim imgstring As String
         Using m As New MemoryStream
             img.Save(m, format)
-            imgstring = Convert.ToBase64String(m.ToArray())
-            Return String.Concat(imgstring)
+            Return Convert.ToBase64String(m.ToArray())
         End Using
     End Function
 

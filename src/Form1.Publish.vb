@@ -105,8 +105,7 @@ Partial Public Class Form1
             str_enclevelmin = "1"
         End If
 
-        Dim str_icondata As String = ""
-        str_icondata = currenticon
+        Dim str_icondata As String = currenticon
 
         Dim str_printerwait As String = "1"
         ' Checking WaitPrinter sends 0 to -WaitOnPrinterCreation. Leaving it unchecked sends 1.
@@ -495,7 +494,7 @@ Partial Public Class Form1
                     AppV_ps.AddScript("get-appvserverpackage -PackageID """ & psescape(AppVPackageID) & """")
                     Dim pck_output As Collections.ObjectModel.Collection(Of PSObject)
                     Try
-                        pck_output = AppV_ps.Invoke() : Dim pck_cnt2 = pck_output.Count : pkcnt = pck_cnt2.ToString
+                        pck_output = AppV_ps.Invoke() : pkcnt = pck_output.Count
                     Catch ex As Exception
                     End Try
                     AppV_ps.Commands.Clear()

@@ -394,12 +394,11 @@ Partial Public Class Form1
             AppV_ps.Commands.Clear()
 
             Dim temp_getappscnt = AppV_PSOutput_Apps.Count
-            Dim temp_str_getappscnt As String = temp_getappscnt.ToString
             ' Evaluation trimming applies only to the inventory report. It cuts the list from the
             ' end down to five: for 8 packages, temp_max_apps_allowed = 2, so r runs 0 to 2 and
             ' removes 3, leaving 5. With five or fewer nothing is removed.
-            If str_Activated = "False" And temp_str_getappscnt > 5 Then
-                Dim temp_max_apps_allowed As Integer = temp_str_getappscnt - 6
+            If str_Activated = "False" And temp_getappscnt > 5 Then
+                Dim temp_max_apps_allowed As Integer = temp_getappscnt - 6
                 For r = 0 To temp_max_apps_allowed ' for applications not showing on the list that are allowed
                     AppV_PSOutput_Apps.RemoveAt(AppV_PSOutput_Apps.Count - 1)
                 Next

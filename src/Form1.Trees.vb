@@ -305,7 +305,7 @@ Partial Public Class Form1
             AppV_ps.AddScript("get-appvserverpackage | foreach-object Applications")
             Try
                 c_reccol = AppV_ps.Invoke
-                AppVTotalApps = c_reccol.Count.ToString
+                AppVTotalApps = c_reccol.Count
                 Label_AppVTotalApps.Text = AppVTotalApps
             Catch ex As Exception
                 AppVTotalApps = 0
@@ -330,7 +330,7 @@ Partial Public Class Form1
                 AppV_ps.AddScript("get-appvserverpackage")
                 Try
                     c_reccol = AppV_ps.Invoke
-                    AppVTotalPacks = c_reccol.Count.ToString
+                    AppVTotalPacks = c_reccol.Count
                     Label_AppVTotalPacks.Text = AppVTotalPacks
                 Catch ex As Exception
 
