@@ -3,7 +3,7 @@ Public Class AppVTests
     Private Const Gimp As String = "5f1c2a3e-6666-4c6b-9a1e-0a0a0a0a0a06_9e0b7d10-6666-4f00-8a00-000000000006"
 
     <Fact>
-    Public Sub J3_EnterInTheAppVBoxShowsTheLastFivePackagesInEvaluationMode()
+    Public Sub EnterInTheAppVBoxShowsTheLastFivePackagesInEvaluationMode()
         App.Start()
         App.UI(Sub()
                    App.Form.TextBox_AppVMgmtSvr.Text = App.AppVServer
@@ -15,7 +15,7 @@ Public Class AppVTests
     End Sub
 
     <Fact>
-    Public Sub J3_AnUnknownAppVServerIsTold()
+    Public Sub AnUnknownAppVServerIsTold()
         App.Connect()
         App.Post(Sub()
                      App.Form.TextBox_AppVMgmtSvr.Text = "NOSUCHSERVER"
@@ -27,7 +27,7 @@ Public Class AppVTests
     End Sub
 
     <Fact>
-    Public Sub J13_SelectingAPackageShowsItsDetailsEntitlementsAndFarmApplications()
+    Public Sub SelectingAPackageShowsItsDetailsEntitlementsAndFarmApplications()
         App.Connect()
         App.SelectAppV(SevenZip)
         Assert.True(App.UI(Function() App.Form.Panel_APPVPROPS.Visible))
@@ -43,7 +43,7 @@ Public Class AppVTests
     End Sub
 
     <Fact>
-    Public Sub J14_SelectingAShortcutShowsItsTargetAndTheIconFromThePackage()
+    Public Sub SelectingAShortcutShowsItsTargetAndTheIconFromThePackage()
         App.Connect()
         App.SelectAppV("[{Common Programs}]\7-Zip\7-Zip File Manager.lnk")
         Assert.True(App.UI(Function() App.Form.Panel_APPVTARGET.Visible))
@@ -53,7 +53,7 @@ Public Class AppVTests
     End Sub
 
     <Fact>
-    Public Sub J20_AppVReportsListTheTrimmedInventoryAndThePublishedApplications()
+    Public Sub AppVReportsListTheTrimmedInventoryAndThePublishedApplications()
         App.Connect()
         Dim report As String = App.Report(Sub()
                                               App.Form.RadioButton_AppVRep1.Checked = True
@@ -74,7 +74,7 @@ Public Class AppVTests
 
     ''' <summary>The browser found first on the PATH here records how it was started.</summary>
     <Fact>
-    Public Sub J23_ViewStartsThePackageBrowserAndEnablesTheButtonAgain()
+    Public Sub ViewStartsThePackageBrowserAndEnablesTheButtonAgain()
         App.Connect()
         App.SelectAppV(SevenZip)
         Dim browser As String = IO.Path.Combine(App.Data, "browser")

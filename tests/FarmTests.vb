@@ -1,6 +1,6 @@
 Public Class FarmTests
     <Fact>
-    Public Sub J2_EnterInTheFarmBoxBuildsTheFarmTree()
+    Public Sub EnterInTheFarmBoxBuildsTheFarmTree()
         App.Start()
         App.UI(Sub()
                    App.Form.TextBox_XenAppDC.Text = App.FarmServer
@@ -16,7 +16,7 @@ Public Class FarmTests
     <Theory>
     <InlineData("NOSUCHSERVER")>
     <InlineData("")>
-    Public Sub J2_AnUnknownFarmServerIsToldAndLeavesTheFarmDisconnected(server As String)
+    Public Sub AnUnknownFarmServerIsToldAndLeavesTheFarmDisconnected(server As String)
         App.Connect()
         App.Post(Sub()
                      App.Form.TextBox_XenAppDC.Text = server
@@ -27,7 +27,7 @@ Public Class FarmTests
     End Sub
 
     <Fact>
-    Public Sub J4_SelectingAnApplicationShowsItsDetails()
+    Public Sub SelectingAnApplicationShowsItsDetails()
         App.Connect()
         App.SelectFarm("105")
         Assert.True(App.UI(Function() App.Form.Panel_CITRIXAPP.Visible))
@@ -40,7 +40,7 @@ Public Class FarmTests
     End Sub
 
     <Fact>
-    Public Sub J5_SelectingAServerShowsItsDetails()
+    Public Sub SelectingAServerShowsItsDetails()
         App.Connect()
         App.SelectFarm("XA-S01")
         Assert.Equal("XA-S01|London|MostPreferred|6.5.7601|Platinum|AllowLogOns|CTXLIC01:27000|12", App.UI(Function() String.Join("|", App.Form.Label_CTXSRVId.Text, App.Form.Label_CTXSRVZone.Text, App.Form.Label_CTXSRVEP.Text, App.Form.Label_CTXSRVVer.Text, App.Form.Label_CTXSRVEd.Text, App.Form.Label_CTXSRVLogons.Text, App.Form.Label_CTXSRVLicSrv.Text, App.Form.Label_CTXSRVSessCount.Text)))
@@ -49,7 +49,7 @@ Public Class FarmTests
     End Sub
 
     <Fact>
-    Public Sub J6_SelectingAWorkerGroupShowsItsDetails()
+    Public Sub SelectingAWorkerGroupShowsItsDetails()
         App.Connect()
         App.SelectFarm("XA-W01")
         Assert.Equal("Servers that host Office|XA-W01|Office Servers", App.UI(Function() String.Join("|", App.Form.Label_CTXWGDESC.Text, App.Form.Label_CTXWGID.Text, App.Form.Label_CTXWGNAME.Text)))
@@ -60,7 +60,7 @@ Public Class FarmTests
     End Sub
 
     <Fact>
-    Public Sub J7_FarmAndFolderViewsListTheirContents()
+    Public Sub FarmAndFolderViewsListTheirContents()
         App.Connect()
         App.SelectFarm("Farm")
         Assert.True(App.UI(Function() App.Form.Panel_CitrixInfo.Visible))
@@ -77,7 +77,7 @@ Public Class FarmTests
     End Sub
 
     <Fact>
-    Public Sub J8_PropertiesOnAFolderListItemSelectsItInTheTree()
+    Public Sub PropertiesOnAFolderListItemSelectsItInTheTree()
         App.Connect()
         App.SelectFarm("Servers")
         App.UI(Sub()
@@ -90,7 +90,7 @@ Public Class FarmTests
     End Sub
 
     <Fact>
-    Public Sub J9_EnableDisableFlipsTheApplicationAndTheFarmKeepsIt()
+    Public Sub EnableDisableFlipsTheApplicationAndTheFarmKeepsIt()
         App.Connect()
         App.SelectFarm("102")
         App.UI(Sub() App.Form.Button_CTXENDIS.PerformClick())
@@ -104,7 +104,7 @@ Public Class FarmTests
     End Sub
 
     <Fact>
-    Public Sub J10_AddServersAndWorkerGroupsOffersOnlyTheUnassigned()
+    Public Sub AddServersAndWorkerGroupsOffersOnlyTheUnassigned()
         App.Connect()
         App.SelectFarm("101")
         App.MenuOnNode("101", Function() App.Form.AddServerWorkerGroupToolStripMenuItem)
@@ -128,7 +128,7 @@ Public Class FarmTests
     End Sub
 
     <Fact>
-    Public Sub J11_RemoveServersTakesTheTickedOnesAway()
+    Public Sub RemoveServersTakesTheTickedOnesAway()
         App.Connect()
         App.SelectFarm("104")
         App.MenuOnNode("104", Function() App.Form.RemoveServerWorkerGroupToolStripMenuItem)
@@ -144,7 +144,7 @@ Public Class FarmTests
     End Sub
 
     <Fact>
-    Public Sub J12_DeleteAsksFirstAndCancelKeepsTheApplication()
+    Public Sub DeleteAsksFirstAndCancelKeepsTheApplication()
         App.Connect()
         App.SelectFarm("103")
         App.MenuOnNode("103", Function() App.Form.DeleteToolStripMenuItem)

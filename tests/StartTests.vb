@@ -2,7 +2,7 @@
 
 Public Class StartTests
     <Fact>
-    Public Sub J1_StartsInEvaluationModeAndDisconnected()
+    Public Sub StartsInEvaluationModeAndDisconnected()
         App.Start()
         Assert.Contains("Evaluation Mode", App.StartMessage)
         Assert.Equal("False", App.Form.str_Activated)

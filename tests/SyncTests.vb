@@ -11,7 +11,7 @@ Public Class SyncTests
     End Function
 
     <Fact>
-    Public Sub J15_PublishRefusesBadInputThenCreatesTheApplicationWithTheEntitledGroups()
+    Public Sub PublishRefusesBadInputThenCreatesTheApplicationWithTheEntitledGroups()
         Dim dialog As Dialog_Props = OpenPublish()
         Assert.Equal("VLC media player", App.OnUI(dialog, New Func(Of String)(Function() dialog.TextBox_DisplayName.Text)))
         App.OnUI(dialog, New Action(Sub() dialog.TextBox_DisplayName.Text = ""))
@@ -43,7 +43,7 @@ Public Class SyncTests
     End Sub
 
     <Fact>
-    Public Sub J15_PublishToAFolderDeletedMeanwhileIsToldItFailed()
+    Public Sub PublishToAFolderDeletedMeanwhileIsToldItFailed()
         Dim dialog As Dialog_Props = OpenPublish()
         App.OnUI(dialog, New Action(Sub()
                           dialog.TreeView_XA6Folders.SelectedNode = dialog.TreeView_XA6Folders.Nodes.Find("Applications/Utilities", True)(0)
@@ -63,7 +63,7 @@ Public Class SyncTests
 
     ''' <summary>The newer version's Id is 10, after the current 3 as a number but not as text.</summary>
     <Fact>
-    Public Sub J16_FindSelectsThePackageAndOffersTheNewerVersion()
+    Public Sub FindSelectsThePackageAndOffersTheNewerVersion()
         App.Connect()
         FindPackage("105")
         Assert.Contains("An update is available", App.Answer("OK"))
@@ -73,7 +73,7 @@ Public Class SyncTests
     End Sub
 
     <Fact>
-    Public Sub J16_FindOnAnApplicationThatIsNotFromAppVIsTold()
+    Public Sub FindOnAnApplicationThatIsNotFromAppVIsTold()
         App.Connect()
         App.SelectFarm("101")
         App.Post(Sub() App.Form.FindAppVPackageToolStripMenuItem.PerformClick())
@@ -83,7 +83,7 @@ Public Class SyncTests
     ''' <summary>A package that evaluation mode does not list, a version since deleted from the server
     ''' (whose newer version is offered and cancelled), and a description that names no package.</summary>
     <Fact>
-    Public Sub J16_FindOnAPackageItCannotListIsTold()
+    Public Sub FindOnAPackageItCannotListIsTold()
         App.Connect()
         FindPackage("107")
         Assert.Contains("Unable to locate App-V package", App.Answer("OK"))
@@ -102,7 +102,7 @@ Public Class SyncTests
     End Sub
 
     <Fact>
-    Public Sub J17_SyncMovesTheApplicationToTheSelectedVersionAndItsEntitlements()
+    Public Sub SyncMovesTheApplicationToTheSelectedVersionAndItsEntitlements()
         App.Connect()
         FindPackage("105")
         App.Answer("OK")
@@ -115,7 +115,7 @@ Public Class SyncTests
     End Sub
 
     <Fact>
-    Public Sub J18_SynchroniseAssignedGroupsGivesEveryAppVApplicationItsEntitlements()
+    Public Sub SynchroniseAssignedGroupsGivesEveryAppVApplicationItsEntitlements()
         App.Connect()
         App.ChangeFarm(Sub(farm) farm.<Application>.Single(Function(a) a.@ApplicationId = "107").@Description = "Paint.NET")
         App.MenuOnNode("Applications/App-V", Function() App.Form.ToolStripMenuItem1)
@@ -131,7 +131,7 @@ Public Class SyncTests
     End Sub
 
     <Fact>
-    Public Sub J19_CitrixReportsDescribeEachApplication()
+    Public Sub CitrixReportsDescribeEachApplication()
         App.Connect()
         App.SelectFarm("Farm")
         Dim report As String = App.Report(Sub()

@@ -2,7 +2,7 @@ Public Class WindowTests
     Private Shared ReadOnly Pdfs As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
 
     <Fact>
-    Public Sub J21_ReportWindowSavesPreviewsPrintsAndCloses()
+    Public Sub ReportWindowSavesPreviewsPrintsAndCloses()
         App.Connect()
         App.SelectFarm("Farm")
         Dim run As Action = Sub()
@@ -51,7 +51,7 @@ Public Class WindowTests
     End Sub
 
     <Fact>
-    Public Sub J22_AboutShowsTheVersionAndAWrongSerialKeepsEvaluationMode()
+    Public Sub AboutShowsTheVersionAndAWrongSerialKeepsEvaluationMode()
         App.Start()
         App.Post(Sub() App.Form.Button_About.PerformClick())
         Dim about As Dialog_About = App.WaitFor(Of Dialog_About)(Function(d) True)
@@ -64,7 +64,7 @@ Public Class WindowTests
     End Sub
 
     <Fact>
-    Public Sub J24_ResizeScalesTheControlsAndClosingEndsTheHosts()
+    Public Sub ResizeScalesTheControlsAndClosingEndsTheHosts()
         App.Connect()
         Dim before As Size = App.UI(Function() App.Form.Panel_APPV.Size)
         App.UI(Sub() App.Form.Width += App.Form.Width \ 2)
