@@ -52,7 +52,8 @@ Public Class WindowTests
 
     <Fact>
     Public Sub AboutShowsTheVersionAndAWrongSerialKeepsEvaluationMode()
-        App.Start()
+        App.Connect()
+        App.SelectFarm("Farm")
         App.Post(Sub() App.Form.Button_About.PerformClick())
         Dim about As Dialog_About = App.WaitFor(Of Dialog_About)(Function(d) True)
         Assert.StartsWith("Product Version: ", App.OnUI(about, New Func(Of String)(Function() about.Label_ProdVersion.Text)))
